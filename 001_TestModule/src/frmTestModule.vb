@@ -1060,9 +1060,9 @@ Public Class frmTestModule
     ''' <remarks></remarks>
     Private Sub frmTestModule_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If (File.Exists(My.Application.Info.DirectoryPath + "\custombanner.png")) Then
-            PictureBox1.ImageLocation = My.Application.Info.DirectoryPath + "\custombanner.png"
+            PictureBox1.ImageLocation = IO.Path.GetFullPath(My.Application.Info.DirectoryPath + "\custombanner.png")
         Else
-            PictureBox1.ImageLocation = My.Application.Info.DirectoryPath + "\banner.png"
+            PictureBox1.ImageLocation = IO.Path.GetFullPath(My.Application.Info.DirectoryPath + "\banner.png")
         End If
 
         lblVersion.Text = "Version : 3.3.0"
@@ -1222,11 +1222,12 @@ Public Class frmTestModule
     ''' Import a test module from a local .auth file
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub ImportTest()
+    Friend Sub ImportTest(Optional ByVal authFile As String = "")
         Dim openfileDialog1 As New OpenFileDialog
         openfileDialog1.Filter = "Author Files|*.auth"
         openfileDialog1.Title = "Select a author File"
-        If openfileDialog1.ShowDialog = DialogResult.OK Then
+        openfileDialog1.FileName = authFile
+        If authFile <> "" OrElse openfileDialog1.ShowDialog = DialogResult.OK Then
 
             If openfileDialog1.FileName <> "" Then
 
@@ -1236,7 +1237,7 @@ Public Class frmTestModule
                 End If
                 Directory.CreateDirectory(objfiledir)
                 Dim tempdir As String = ProgramData_Path() + "\Temp"
-                Dim pos As Integer = openfileDialog1.FileName.Trim.LastIndexOf("\")
+                Dim pos As Integer = openfileDialog1.FileName.Trim.LastIndexOfAny({"\"c, "/"c})
                 Dim newName As String = openfileDialog1.FileName.Substring(pos + 1, openfileDialog1.FileName.Length() - pos - 1)
                 Dim stringFolder() = newName.Split(".")
                 Dim folderName = stringFolder(0)
@@ -1669,10 +1670,10 @@ Public Class frmTestModule
 
                 Dim print As Bitmap = New Bitmap(BitMap1)
                 BitMap1.Dispose()
-                print.Save(My.Application.Info.DirectoryPath & "\custombanner.png")
+                print.Save(IO.Path.GetFullPath(My.Application.Info.DirectoryPath & "\custombanner.png"))
                 print.Dispose()
 
-                PictureBox1.ImageLocation = My.Application.Info.DirectoryPath + "\custombanner.png"
+                PictureBox1.ImageLocation = IO.Path.GetFullPath(My.Application.Info.DirectoryPath + "\custombanner.png")
                 PictureBox1.SizeMode = PictureBoxSizeMode.Normal
             End If
         Else
@@ -1683,7 +1684,7 @@ Public Class frmTestModule
     End Sub
 
     Private Sub ResetTToolStripMenuItem_Click(sender As Object, e As EventArgs)
-        PictureBox1.ImageLocation = My.Application.Info.DirectoryPath + "\banner.png"
+        PictureBox1.ImageLocation = IO.Path.GetFullPath(My.Application.Info.DirectoryPath + "\banner.png")
         PictureBox1.SizeMode = PictureBoxSizeMode.Normal
 
         File.Delete(My.Application.Info.DirectoryPath & "\custombanner.png")
@@ -1804,10 +1805,10 @@ Public Class frmTestModule
 
                 Dim print As Bitmap = New Bitmap(BitMap1)
                 BitMap1.Dispose()
-                print.Save(My.Application.Info.DirectoryPath & "\custombanner.png")
+                print.Save(IO.Path.GetFullPath(My.Application.Info.DirectoryPath & "\custombanner.png"))
                 print.Dispose()
 
-                PictureBox1.ImageLocation = My.Application.Info.DirectoryPath + "\custombanner.png"
+                PictureBox1.ImageLocation = IO.Path.GetFullPath(My.Application.Info.DirectoryPath + "\custombanner.png")
                 PictureBox1.SizeMode = PictureBoxSizeMode.Normal
             End If
         Else
@@ -1818,7 +1819,7 @@ Public Class frmTestModule
     End Sub
 
     Private Sub ResetToDefaultLogoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ResetToDefaultLogoToolStripMenuItem.Click
-        PictureBox1.ImageLocation = My.Application.Info.DirectoryPath + "\banner.png"
+        PictureBox1.ImageLocation = IO.Path.GetFullPath(My.Application.Info.DirectoryPath + "\banner.png")
         PictureBox1.SizeMode = PictureBoxSizeMode.Normal
 
         File.Delete(My.Application.Info.DirectoryPath & "\custombanner.png")
@@ -1937,10 +1938,10 @@ Public Class frmTestModule
 
                 Dim print As Bitmap = New Bitmap(BitMap1)
                 BitMap1.Dispose()
-                print.Save(My.Application.Info.DirectoryPath & "\custombanner.png")
+                print.Save(IO.Path.GetFullPath(My.Application.Info.DirectoryPath & "\custombanner.png"))
                 print.Dispose()
 
-                PictureBox1.ImageLocation = My.Application.Info.DirectoryPath + "\custombanner.png"
+                PictureBox1.ImageLocation = IO.Path.GetFullPath(My.Application.Info.DirectoryPath + "\custombanner.png")
                 PictureBox1.SizeMode = PictureBoxSizeMode.Normal
             End If
         Else
@@ -1957,7 +1958,7 @@ Public Class frmTestModule
     End Sub
 
     Private Sub ResetToToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ResetToToolStripMenuItem.Click
-        PictureBox1.ImageLocation = My.Application.Info.DirectoryPath + "\banner.png"
+        PictureBox1.ImageLocation = IO.Path.GetFullPath(My.Application.Info.DirectoryPath + "\banner.png")
         PictureBox1.SizeMode = PictureBoxSizeMode.Normal
 
         File.Delete(My.Application.Info.DirectoryPath & "\custombanner.png")

@@ -1,0 +1,1 @@
+-- author_db.sql placeholder
