@@ -10,4 +10,8 @@ Namespace Global.DllManualSettings
 
     End Class
 
+    ' The library's manual settings; the simulator's results login only imports the name.
+    Public Class ManSet
+    End Class
+
 End Namespace

@@ -11,6 +11,18 @@ Public Module Fixture
     Public ReadOnly ProgramData As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ExamEngine")
     Public ReadOnly BuildDir As String = AppDomain.CurrentDomain.BaseDirectory
 
+    ''' <summary>A small module: two exams of two questions, two categories, single- and multiple-answer questions.</summary>
+    Public Const SampleData As String = "INSERT INTO AdminConfig VALUES (1, 'Networking Basics', 'NB-101', 'E', 1, 1, 2, '1#2', 2, 30, 50, 40, 60, 80, 1, 1, 1, 0, 1, 0, 1, '', 0, 0, 0);" & vbLf &
+        "INSERT INTO Categories VALUES (1, 'Routing', NULL, NULL, 0), (2, 'Switching', NULL, NULL, 0);" & vbLf &
+        "INSERT INTO Questions VALUES (1, 'Which protocol is a link-state protocol?', 1, 0, 'S', '', 1, 'OSPF floods link states.', '', NULL)," & vbLf &
+        " (2, 'Which of these are private ranges?', 1, 0, 'M', '', 1, '10/8 and 192.168/16 are private.', '', NULL)," & vbLf &
+        " (3, 'Which layer does a switch work on?', 2, 0, 'S', '', 1, 'Layer 2.', 'switch.mp4', NULL)," & vbLf &
+        " (4, 'Which of these are switching methods?', 2, 0, 'M', '', 1, 'Both.', '', NULL);" & vbLf &
+        "INSERT INTO Answers VALUES (1, 1, 'RIP', 0), (2, 1, 'OSPF', 1), (3, 2, '10.0.0.0/8', 1), (4, 2, '8.8.8.0/24', 0), (5, 2, '192.168.0.0/16', 1)," & vbLf &
+        " (6, 3, 'Layer 1', 0), (7, 3, 'Layer 2', 1), (8, 4, 'Cut-through', 1), (9, 4, 'Store-and-forward', 1);" & vbLf &
+        "INSERT INTO Singuser_login VALUES (1, 'default_user');" & vbLf &
+        "INSERT INTO Cand_Details VALUES (1, 'Jane Doe', 'jane@example.org', 'secret', 'A1', 'U1', 'NA', 9876543210);"
+
     ''' <summary>Empties ProgramData\ExamEngine and creates ExamDetails.mdb as the install step does.</summary>
     Public Sub ResetProgramData()
         If Directory.Exists(ProgramData) Then Directory.Delete(ProgramData, True)

@@ -802,7 +802,7 @@ Public Class frmTestModule
 
             myprocess.StartInfo.FileName = ProcessPath
 
-            Dim path As String = FolderName + " " + res
+            Dim path As String = """" + FolderName + """ " + res
             myprocess.StartInfo.Arguments = path
 
             myprocess.StartInfo.UseShellExecute = True
@@ -822,7 +822,7 @@ Public Class frmTestModule
             myprocess.StartInfo.FileName = ProcessPath
 
 
-            myprocess.StartInfo.Arguments = FolderName
+            myprocess.StartInfo.Arguments = """" + FolderName + """"
 
             myprocess.StartInfo.UseShellExecute = True
             myprocess.Start()

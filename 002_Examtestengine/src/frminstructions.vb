@@ -77,22 +77,22 @@ Public Class frminstructions
 
             If Not (strpicname = "NA") Then
                 If IO.File.Exists(App_path() & "\" & strpicname) Then
-                    profpic.Load(App_path() & "\" & strpicname)
+                    profpic.Load(IO.Path.GetFullPath(App_path() & "\" & strpicname))
                 Else
 
                     If IO.File.Exists(App_path() & "\defaultprofpic.jpg") Then
-                        profpic.Load(App_path() & "\defaultprofpic.jpg")
+                        profpic.Load(IO.Path.GetFullPath(App_path() & "\defaultprofpic.jpg"))
                     End If
                 End If
 
             Else
                 If IO.File.Exists(App_path() & "\defaultprofpic.jpg") Then
-                    profpic.Load(App_path() & "\defaultprofpic.jpg")
+                    profpic.Load(IO.Path.GetFullPath(App_path() & "\defaultprofpic.jpg"))
                 End If
             End If
         Else
             If IO.File.Exists(App_path() & "\defaultprofpic.jpg") Then
-                profpic.Load(App_path() & "\defaultprofpic.jpg")
+                profpic.Load(IO.Path.GetFullPath(App_path() & "\defaultprofpic.jpg"))
             End If
         End If
         dbreader.Close()

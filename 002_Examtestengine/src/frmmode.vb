@@ -1084,10 +1084,10 @@ Public Class frmmode
     ''' </summary>
     Private Sub procto_addlogo()
         If File.Exists(My.Application.Info.DirectoryPath + "\custombanner.png") Then
-            piclogo.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath + "\custombanner.png")
+            piclogo.Image = System.Drawing.Image.FromFile(IO.Path.GetFullPath(My.Application.Info.DirectoryPath + "\custombanner.png"))
             piclogo.SizeMode = PictureBoxSizeMode.StretchImage
         Else
-            piclogo.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath + "\banner.png")
+            piclogo.Image = System.Drawing.Image.FromFile(IO.Path.GetFullPath(My.Application.Info.DirectoryPath + "\banner.png"))
         End If
     End Sub
 

@@ -59,7 +59,7 @@ Public Class frmscorereportviewer
             RichTextBox1.SelectionStart = Len(RichTextBox1.Text)
             RichTextBox1.SelectionLength = 0
             Dim img As Image
-            img = Image.FromFile(App_path() & "\percscale.png")
+            img = Image.FromFile(IO.Path.GetFullPath(App_path() & "\percscale.png"))
             Clipboard.SetImage(img)
             RichTextBox1.Paste()
             ' Image.FromFile keeps the file locked until the image is disposed. Releasing it lets
@@ -181,7 +181,7 @@ Public Class frmscorereportviewer
         Try
             Using bm As New Bitmap(Panel1.Width, Panel1.Height)
                 Panel1.DrawToBitmap(bm, New Rectangle(0, 0, bm.Width, bm.Height))
-                bm.Save(App_path() & "\percscale.png")
+                bm.Save(IO.Path.GetFullPath(App_path() & "\percscale.png"))
             End Using
         Catch
             MessageBox.Show("Error.....")

@@ -130,10 +130,10 @@ Public Class frmuserresultslogin
 
     Private Sub procto_addlogo()
         If File.Exists(My.Application.Info.DirectoryPath & "\custombanner.png") Then
-            piclogo.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\custombanner.png")
+            piclogo.Image = Image.FromFile(IO.Path.GetFullPath(My.Application.Info.DirectoryPath & "\custombanner.png"))
             piclogo.SizeMode = PictureBoxSizeMode.StretchImage
         Else
-            piclogo.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\banner.png")
+            piclogo.Image = Image.FromFile(IO.Path.GetFullPath(My.Application.Info.DirectoryPath & "\banner.png"))
         End If
     End Sub
 

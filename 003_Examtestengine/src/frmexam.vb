@@ -1,0 +1,4 @@
+Namespace Examtestengine
+Public Class frmexam
+End Class
+End Namespace
