@@ -27,16 +27,7 @@ Public Class frmcandresults
             MsgBox("Please select a result")
             Exit Sub
         End If
-        Dim cmd As New OleDbCommand("select * from ExamResults where ResultId=?", con)
-        cmd.Parameters.AddWithValue("@ResultId", lstresults.SelectedItems(0).Tag)
-        Dim rdr As OleDbDataReader = cmd.ExecuteReader()
-        rdr.Read()
-        Dim strres As String = String.Join("#", rdr("UserName"), rdr("ExamDate"), rdr("ExamTime"), rdr("ExamNum"), rdr("Grade"), rdr("Score"),
-                                           rdr("MaxScore"), rdr("PassScore"), rdr("Percentage"), rdr("Result"), rdr("PassPercentage"))
-        Dim strcatscores() As String = Split(rdr("CatScores"), "|")
-        rdr.Close()
-        Dim frmreport As New frmscorereportviewer(strres, strcatscores)
-        frmreport.Show()
+        show_scorereport(lstresults.SelectedItems(0).Tag)
     End Sub
 
     Private Sub butclose_Click(sender As Object, e As EventArgs) Handles butclose.Click

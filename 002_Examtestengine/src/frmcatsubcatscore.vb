@@ -200,7 +200,7 @@ Public Class frmcatsubcatscore
     ''' </summary>
     Private Function fetch_categoryscore(ByVal intcatind As Short, ByVal shqid As Short) As Short
         'retrieves current question's marks
-        Dim cmdqscore As New OleDbCommand("select Grade from Questions where Qid=" & shqid & "and CatInd=" & intcatind, con)
+        Dim cmdqscore As New OleDbCommand("select Grade from Questions where Qid=" & shqid & " and CatInd=" & intcatind, con)
         Dim drqscore As OleDbDataReader
         Dim shGrade As Short
         drqscore = cmdqscore.ExecuteReader

@@ -186,6 +186,23 @@ Public Module modcon
     Public Sub close_video()
     End Sub
 
+    ''' <summary>
+    ''' Opens the score report of a stored result (ExamResults), with its category scores.
+    ''' </summary>
+    Public Sub show_scorereport(ByVal intresultid As Integer)
+        Dim cmd As New OleDbCommand("select * from ExamResults where ResultId=?", con)
+        cmd.Parameters.AddWithValue("@ResultId", intresultid)
+        Dim rdr As OleDbDataReader = cmd.ExecuteReader()
+        rdr.Read()
+        Dim strres As String = String.Join("#", rdr("UserName"), rdr("ExamDate"), rdr("ExamTime"), rdr("ExamNum"), rdr("Grade"),
+                                           "Score Obtained: " & rdr("Score"), "Max Score: " & rdr("MaxScore"), "Pass Score: " & rdr("PassScore"),
+                                           rdr("Percentage"), rdr("Result"), rdr("PassPercentage"))
+        Dim strcatscores() As String = Split(rdr("CatScores"), "|")
+        rdr.Close()
+        Dim frmreport As New frmscorereportviewer(strres, strcatscores)
+        frmreport.Show()
+    End Sub
+
     ' The procedures below serve online exams (gblnexamonline), which nothing in this version starts.
 
     Public Function functoretfinalftppath() As String
