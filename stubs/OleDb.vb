@@ -74,8 +74,14 @@ Namespace Global.System.Data.OleDb
             Return Prepare().ExecuteNonQuery()
         End Function
 
+        ' The rows are read at once and the SQLite reader closed, so that no open reader keeps the file
+        ' locked against the program's other connections, as Jet's page locks would not.
         Public Function ExecuteReader() As OleDbDataReader
-            Return New OleDbDataReader(Prepare().ExecuteReader())
+            Dim rows As New DataTable
+            Using reader As Common.DbDataReader = Prepare().ExecuteReader()
+                rows.Load(reader)
+            End Using
+            Return New OleDbDataReader(rows.CreateDataReader())
         End Function
     End Class
 

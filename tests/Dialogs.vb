@@ -1,8 +1,9 @@
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Answers the modal message boxes a tested path shows, in order, and keeps their texts. It runs on the
-''' test's own thread, from the message loop the modal box itself runs.
+''' Answers the modal dialogs a tested path shows, in order, and keeps their texts. It runs on the test's
+''' own thread, from the message loop the modal dialog itself runs. An answer is the text of the button to
+''' press, or "Button:value" to type the value (a file name, a note) first.
 ''' </summary>
 Public Class Dialogs
     Implements IDisposable
@@ -17,14 +18,29 @@ Public Class Dialogs
     End Sub
 
     Private Sub Poll_Tick(sender As Object, e As EventArgs) Handles Poll.Tick
-        For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If box.GetType().Name <> "MessageBoxForm" OrElse Not box.Visible Then Continue For
-            Dim text = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            Messages.Add(CStr(text.GetValue(box)))
-            Dim answer As String = If(Answers.Count > 0, Answers.Dequeue(), "OK")
-            box.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = answer).PerformClick()
+        For Each dialog As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not dialog.Modal OrElse Not dialog.Visible Then Continue For
+            Dim text = dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Messages.Add(If(text Is Nothing, dialog.Text, CStr(text?.GetValue(dialog))))
+            Dim answer() As String = If(Answers.Count > 0, Answers.Dequeue(), "OK").Split({":"c}, 2)
+            Dim controls = All(dialog)
+            If answer.Length > 1 Then
+                Dim entry As Control = controls.FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown)
+                entry = If(entry, controls.First(Function(c) TypeOf c Is TextBox))
+                entry.Text = answer(1)
+            End If
+            controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = answer(0)).PerformClick()
         Next
     End Sub
+
+    Public Shared Function All(ByVal parent As Control) As List(Of Control)
+        Dim found As New List(Of Control)
+        For Each child As Control In parent.Controls
+            found.Add(child)
+            found.AddRange(All(child))
+        Next
+        Return found
+    End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Poll.Dispose()

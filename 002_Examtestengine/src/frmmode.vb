@@ -357,6 +357,12 @@ Public Class frmmode
     End Sub
 
     Private Sub butclearbookmark_click(sender As Object, e As EventArgs)
+        If MsgBox("Do you want to clear all Bookmarked Questions?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
+            Exit Sub
+        End If
+        Dim cmd As New OleDbCommand("delete * from BookMarkExam", con)
+        cmd.ExecuteNonQuery()
+        butclearbookmark.Enabled = False
     End Sub
 
     ''' <summary>
