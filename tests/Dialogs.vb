@@ -21,9 +21,13 @@ Public Class Dialogs
         For Each dialog As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not dialog.Modal OrElse Not dialog.Visible Then Continue For
             Dim text = dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            Messages.Add(If(text Is Nothing, dialog.Text, CStr(text?.GetValue(dialog))))
-            Dim answer() As String = If(Answers.Count > 0, Answers.Dequeue(), "OK").Split({":"c}, 2)
             Dim controls = All(dialog)
+            If text Is Nothing Then
+                Messages.Add(String.Join(" ", {dialog.Text}.Concat(controls.OfType(Of Label).Select(Function(l) l.Text))))
+            Else
+                Messages.Add(CStr(text.GetValue(dialog)))
+            End If
+            Dim answer() As String = If(Answers.Count > 0, Answers.Dequeue(), "OK").Split({":"c}, 2)
             If answer.Length > 1 Then
                 Dim entry As Control = controls.FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown)
                 entry = If(entry, controls.First(Function(c) TypeOf c Is TextBox))

@@ -181,4 +181,71 @@ Public Class SimulatorTests
         Assert.NotNull(OpenForm(Of frmmode)())
     End Sub
 
+    <Fact>
+    Public Sub FlashCardsAndNotesShowTheQuestionsExtras()
+        Dim exam = ExamScreen("Exam2")
+        Using dialogs As New Dialogs("OK", "OK:Layer 2 is data link", "Close")
+            Find(Of Button)(exam, "butflashcard").PerformClick()
+            Find(Of Button)(exam, "butnotes").PerformClick()
+            Find(Of Button)(exam, "butaudflashcard").PerformClick()
+            Assert.Equal("Layer 2.", dialogs.Messages(0))
+            Assert.EndsWith(Folder & "\switch.mp4", dialogs.Messages(2))
+        End Using
+        Assert.Equal("Layer 2 is data link", Scalar(Database, "select Notes from QuesNotes where QId=3"))
+    End Sub
+
+    <Fact>
+    Public Sub TimerPausesAndEndsTheExamAtZero()
+        RunSql(Database, "update AdminConfig set MaxTime=0")
+        Dim exam = ExamScreen("Exam1")
+        Find(Of Button)(exam, "butpausetime").PerformClick()
+        Assert.Equal("Start Timer", Find(exam, "butpausetime").Text)
+        Find(Of Button)(exam, "butpausetime").PerformClick()
+        Using dialogs As New Dialogs("OK", "Cancel")
+            Dim deadline = DateTime.Now.AddSeconds(5)
+            While Not exam.IsDisposed AndAlso DateTime.Now < deadline
+                Application.DoEvents()
+            End While
+            Assert.Equal("Time is up, the exam ends now", dialogs.Messages(0))
+        End Using
+        Assert.Equal(1L, Scalar(Database, "select count(*) from ExamResults"))
+    End Sub
+
+    <Fact>
+    Public Sub LearnSettingsBuildTheChosenSetAndRefuseAnEmptyChoice()
+        Dim mode = ModeScreen()
+        Find(Of Button)(mode, "butnext").PerformClick()
+        Dim settings = OpenForm(Of frmsettings)()
+        Using dialogs As New Dialogs()
+            Find(Of Button)(settings, "butnext").PerformClick()
+            Assert.Equal({"Please select the questions to learn"}, dialogs.Messages)
+        End Using
+        Assert.Equal({"Exam1", "Exam2", "All Questions"}, Find(Of ComboBox)(settings, "cboset").Items.Cast(Of String))
+        Find(Of ComboBox)(settings, "cboset").SelectedIndex = 1
+        Find(Of Button)(settings, "butnext").PerformClick()
+        Assert.Equal({3, 4}, QuestIds())
+        Assert.NotNull(OpenForm(Of frminstructions)())
+    End Sub
+
+    <Fact>
+    Public Sub ShowAnswerInLearnModeMarksTheAnswerAndKeepsAWrongOne()
+        Dim mode = ModeScreen()
+        Find(Of Button)(mode, "butnext").PerformClick()
+        Find(Of ComboBox)(OpenForm(Of frmsettings)(), "cboset").SelectedIndex = 0
+        Find(Of Button)(OpenForm(Of frmsettings)(), "butnext").PerformClick()
+        Raise(Find(OpenForm(Of frminstructions)(), "lblstartexam"))
+        Dim exam = OpenForm(Of frmexam)()
+        Choose(exam, "RIP")
+        Find(Of Button)(exam, "butshowans").PerformClick()
+        Assert.Equal("Incorrectly answered", Find(exam, "lblansstatus").Text)
+        Assert.Equal(1L, Scalar(Database, "select QId from incorrectquesexam"))
+        Choose(exam, "OSPF")
+        Find(Of Button)(exam, "butshowans").PerformClick()
+        Assert.Equal("Correctly answered", Find(exam, "lblansstatus").Text)
+        Using New Dialogs("Yes", "Cancel")
+            Find(Of Button)(exam, "butexit").PerformClick()
+        End Using
+        Assert.NotNull(OpenForm(Of frmsettings)())
+    End Sub
+
 End Class
