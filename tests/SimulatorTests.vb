@@ -14,6 +14,8 @@ Public Class SimulatorTests
         ResetProgramData()
         Database = IO.Path.Combine(MakeModule(Folder, SampleData), "author_db.mdb")
         open_module(Folder)
+        gblnResOpen = False
+        gstrsuser = ""
         Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\Adobe\Acrobat Reader\11.0\InstallPath").SetValue("", "/usr/bin")
     End Sub
 
@@ -246,6 +248,82 @@ Public Class SimulatorTests
             Find(Of Button)(exam, "butexit").PerformClick()
         End Using
         Assert.NotNull(OpenForm(Of frmsettings)())
+    End Sub
+
+    Private Const Jane As String = "jane@example.org"
+
+    <Fact>
+    Public Sub ResultsLoginChecksTheCandidatesPassword()
+        Dim login = Show(functoret_firstscreen("results"))
+        Dim users = Find(Of ComboBox)(login, "cbousername")
+        Assert.Equal({"default_user", Jane}, users.Items.Cast(Of Object).Select(Function(u) CStr(u)))
+        users.SelectedIndex = 1
+        Using dialogs As New Dialogs("OK", "OK")
+            Find(Of Button)(login, "butenter").PerformClick()
+            Find(Of TextBox)(login, "txtpassword").Text = "guess"
+            Find(Of Button)(login, "butenter").PerformClick()
+            Assert.Equal({"Please enter the password", "Wrong password"}, dialogs.Messages)
+        End Using
+        Find(Of TextBox)(login, "txtpassword").Text = "secret"
+        Find(Of Button)(login, "butenter").PerformClick()
+        Assert.Equal(Jane, gstrsuser)
+        Assert.NotNull(OpenForm(Of frmcandresults)())
+    End Sub
+
+    <Fact>
+    Public Sub PreviousResultsListTheUsersResultsNewestFirstAndOpenTheReport()
+        RunSql(Database, "insert into ExamResults (UserName,ExamDate,ExamTime,ExamNum,Grade,Score,MaxScore,PassScore,Percentage,Result,PassPercentage,CatScores) values " &
+               "('jane@example.org','1 Dec 2026','10:00:00','Exam1','Beginner',1,2,1,50,'Pass',50,'1#Routing#1|')," &
+               "('jane@example.org','2 Dec 2026','11:00:00','Exam2','Expert',2,2,1,100,'Pass',50,'1#Switching#2|')," &
+               "('default_user','3 Dec 2026','12:00:00','Exam1','Beginner',0,2,1,0,'Fail',50,'')")
+        gstrsuser = Jane
+        Dim results = Show(New frmcandresults)
+        Dim rows = Find(Of ListView)(results, "lstresults").Items
+        Assert.Equal({"2 Dec 2026 Exam2 Pass", "1 Dec 2026 Exam1 Pass"}, rows.Cast(Of ListViewItem).Select(Function(r) r.SubItems(0).Text & " " & r.SubItems(2).Text & " " & r.SubItems(4).Text))
+        Dim mode = ModeScreen()
+        Find(Of Button)(mode, "butnext").PerformClick()
+        Assert.Null(OpenForm(Of frmsettings)())
+        rows(0).Selected = True
+        Using dialogs As New Dialogs("Cancel")
+            Find(Of Button)(results, "butview").PerformClick()
+            Assert.Equal("Save As", dialogs.Messages.Single().Split(" "c)(0) & " " & dialogs.Messages.Single().Split(" "c)(1))
+        End Using
+        Dim report = OpenForm(Of frmscorereportviewer)()
+        Assert.Contains("Switching", Find(report, "RichTextBox1").Text)
+        Assert.Equal("Score Obtained: 2", Find(report, "lblscoreobt").Text)
+    End Sub
+
+    <Fact>
+    Public Sub ForgotPasswordNeedsTheRegisteredMobileNumber()
+        Dim forgot = Show(New frmforgotpass(Jane))
+        Using dialogs As New Dialogs()
+            For Each number As String In {"12345", "1234567890", "9876543210"}
+                Find(Of TextBox)(forgot, "txtmobilenumber").Text = number
+                Find(Of Button)(forgot, "butok").PerformClick()
+            Next
+            Assert.Equal({"Enter valid mobile number,10 digit number", "Mobile number is not registered", "Your password is secret"}, dialogs.Messages)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ExamConfigurationSavesTheSettingsTheModeScreenShows()
+        Dim conf = Show(functoret_firstscreen("examconf"))
+        Assert.Equal("2", Find(conf, "txtexams").Text)
+        Assert.True(Find(Of CheckBox)(conf, "chkfinalexam").Checked)
+        Using dialogs As New Dialogs("OK", "OK")
+            Find(conf, "txtexams").Text = "0"
+            Find(Of Button)(conf, "butsave").PerformClick()
+            Find(conf, "txtexams").Text = "3"
+            Find(Of CheckBox)(conf, "chkfinalexam").Checked = False
+            Find(Of Button)(conf, "butsave").PerformClick()
+            Assert.Equal({"Number of exams must be a whole number greater than 0", "Exam configuration saved"}, dialogs.Messages)
+        End Using
+        Assert.Equal("3#0", Scalar(Database, "select Exams||'#'||FinalExam from AdminConfig"))
+        Find(Of Button)(conf, "butclose").PerformClick()
+        Dim mode = OpenForm(Of frmmode)()
+        Find(Of RadioButton)(mode, "rdoexammode").PerformClick()
+        Assert.Equal({"Exam1", "Exam2", "Exam3"}, Choices(mode).Take(3).Select(Function(r) r.Text))
+        Assert.False(Choices(mode).Single(Function(r) r.Text = "Final Exam").Enabled)
     End Sub
 
 End Class

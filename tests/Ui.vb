@@ -24,7 +24,7 @@ Public Module Ui
     End Function
 
     Public Function OpenForm(Of T As Form)() As T
-        Return Application.OpenForms.OfType(Of T).LastOrDefault(Function(f) Not f.IsDisposed)
+        Return Application.OpenForms.OfType(Of T).LastOrDefault()
     End Function
 
     ''' <summary>Raises a control's Click or MouseDown as a mouse click does, for controls with no PerformClick.</summary>
