@@ -25,15 +25,19 @@ Public Module Fixture
 
     ''' <summary>Empties ProgramData\ExamEngine and creates ExamDetails.mdb as the install step does.</summary>
     Public Sub ResetProgramData()
+        ' Mono's file dialogs start on the desktop folder and complain in a message box when it is missing.
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
         If Directory.Exists(ProgramData) Then Directory.Delete(ProgramData, True)
         Directory.CreateDirectory(ProgramData)
         RunSql(Path.Combine(ProgramData, "ExamDetails.mdb"), File.ReadAllText(Path.Combine(BuildDir, "ExamDetails.sql")))
     End Sub
 
-    ''' <summary>Makes the folder Name_Author_Date with exam.enc and an author_db.mdb from the schema.</summary>
+    ''' <summary>Makes the folder Name_Author_Date as an import leaves it: exam.enc, an author_db.mdb from the schema, Reports and results.</summary>
     Public Function MakeModule(ByVal folderName As String, Optional ByVal data As String = "") As String
         Dim folder As String = Path.Combine(ProgramData, folderName)
         Directory.CreateDirectory(folder)
+        Directory.CreateDirectory(Path.Combine(folder, "Reports"))
+        Directory.CreateDirectory(Path.Combine(folder, "results"))
         File.WriteAllText(Path.Combine(folder, "exam.enc"), folderName & "_1")
         RunSql(Path.Combine(folder, "author_db.mdb"), File.ReadAllText(Path.Combine(BuildDir, "author_db.sql")) & data)
         Return folder

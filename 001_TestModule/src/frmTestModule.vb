@@ -1265,7 +1265,7 @@ Public Class frmTestModule
                         End If
                         Exit Sub
                     End If
-                    addName = directoryName
+                    addName = IO.Path.GetFullPath(directoryName)
                     If (Directory.Exists(directoryName)) Then
                         Dim strmsg As New MsgBoxResult
                         strmsg = MsgBox("Exam already exists. Do you want to replace the exam? All previous results will be lost.", vbOKCancel, "Replace Exam")
@@ -1336,7 +1336,7 @@ Public Class frmTestModule
     End Sub
     Private Function IsInsideProgramData(ByVal target As String) As Boolean
         Try
-            Dim baseDir As String = System.IO.Path.GetFullPath(CStr(ProgramData_Path())).TrimEnd("\"c) + "\"
+            Dim baseDir As String = System.IO.Path.GetFullPath(CStr(ProgramData_Path())).TrimEnd("\"c) + System.IO.Path.DirectorySeparatorChar
             Dim fullTarget As String = System.IO.Path.GetFullPath(target).TrimEnd("\"c)
             Return fullTarget.StartsWith(baseDir, StringComparison.OrdinalIgnoreCase)
         Catch
