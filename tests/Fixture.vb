@@ -43,6 +43,16 @@ Public Module Fixture
         Return folder
     End Function
 
+    ''' <summary>
+    ''' Takes the test's own network namespace on or off line: a veth pair with a route of its own makes
+    ''' the programs see a network; no traffic leaves the namespace.
+    ''' </summary>
+    Public Sub Network(ByVal up As Boolean)
+        For Each command As String In If(up, {"link add veth0 type veth peer name veth1", "addr add 192.0.2.1/24 dev veth0", "link set veth1 up", "link set veth0 up"}, {"link del veth0"})
+            Process.Start("ip", command).WaitForExit()
+        Next
+    End Sub
+
     Public Sub RunSql(ByVal database As String, ByVal sql As String)
         Using cn As New SqliteConnection("Data Source=" & database)
             cn.Open()

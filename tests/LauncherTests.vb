@@ -54,7 +54,7 @@ Public Class LauncherTests
     ''' Waits for the simulator the launcher starts and lets it run, then closes it as its user would; gives
     ''' its command line, and whether the launcher hid meanwhile.
     ''' </summary>
-    Private Shared Function CatchSimulator(ByVal launcher As Form) As Task(Of String)
+    Private Shared Function CatchSimulator(ByVal launcher As Form, Optional ByVal program As String = "ExamSimulator-Demo.exe") As Task(Of String)
         Return Task.Run(Function()
                             Dim deadline As DateTime = DateTime.Now.AddSeconds(30)
                             While DateTime.Now < deadline
@@ -64,12 +64,12 @@ Public Class LauncherTests
                                         cmdline = File.ReadAllText(proc & "/cmdline").Replace(vbNullChar, " ").Trim
                                     Catch ex As IOException
                                     End Try
-                                    If cmdline.Contains("ExamSimulator-Demo.exe") Then
+                                    If cmdline.Contains(program) Then
                                         Threading.Thread.Sleep(3000)
                                         Dim hidden As Boolean = Not launcher.Visible
                                         Dim simulator As Process = Process.GetProcessById(CInt(Path.GetFileName(proc)))
                                         simulator.Kill()
-                                        Return cmdline.Substring(cmdline.IndexOf("ExamSimulator-Demo.exe")) & If(hidden, " (launcher hidden)", "")
+                                        Return cmdline.Substring(cmdline.IndexOf(program)) & If(hidden, " (launcher hidden)", "")
                                     End If
                                 Next
                                 Threading.Thread.Sleep(100)
@@ -198,13 +198,24 @@ Public Class LauncherTests
     End Sub
 
     <Fact>
-    Public Sub LoginAsAuthorNeedsTheNetwork()
+    Public Sub LoginAsAuthorStartsTheAuthorProgramOnlyOnline()
         MakeModule("Demo_Ellerix_06-04-21")
         Dim shown = Launcher()
-        Using dialogs As New Dialogs()
+        Using dialogs As New Dialogs("OK")
             MenuItem(shown, "Login As Author").PerformClick()
             Assert.Equal({"You need Internet connectivity to use this feature. Please check your Internet connection"}, dialogs.Messages)
         End Using
+        Network(True)
+        Try
+            Dim started = CatchSimulator(shown, "ExamModuleDemo.exe")
+            Using dialogs As New Dialogs("OK")
+                MenuItem(shown, "Login As Author").PerformClick()
+                Assert.Equal({"Starting the Trial version of Author module"}, dialogs.Messages)
+            End Using
+            Assert.Equal("ExamModuleDemo.exe (launcher hidden)", started.Result)
+        Finally
+            Network(False)
+        End Try
     End Sub
 
     <Fact>
