@@ -53,6 +53,44 @@ Public Module Fixture
         Next
     End Sub
 
+    ''' <summary>A .auth file as the author program makes it: a zip of exam.enc and author_db.mdb.</summary>
+    Public Function MakeAuth(ByVal folderName As String, Optional ByVal withExamEnc As Boolean = True) As String
+        Dim source As String = Path.Combine(Path.GetTempPath(), "authsource")
+        If Directory.Exists(source) Then Directory.Delete(source, True)
+        Directory.CreateDirectory(source)
+        If withExamEnc Then File.WriteAllText(Path.Combine(source, "exam.enc"), folderName & "_1")
+        RunSql(Path.Combine(source, "author_db.mdb"), File.ReadAllText(Path.Combine(BuildDir, "author_db.sql")) & SampleData)
+        Dim auth As String = Path.Combine(Path.GetTempPath(), folderName.Split("_"c)(0) & ".auth")
+        File.Delete(auth)
+        Compression.ZipFile.CreateFromDirectory(source, auth)
+        Return auth
+    End Function
+
+    Public ReadOnly Served As String = Path.Combine(Path.GetTempPath(), "served")
+    Public ReadOnly ServerLog As String = Path.Combine(Path.GetTempPath(), "served.log")
+
+    ''' <summary>Writes the update server's Engine.xml: the newest version and its installer's address.</summary>
+    Public Sub ServeVersion(ByVal version As String)
+        Directory.CreateDirectory(Path.Combine(Served, "CBTUpdates"))
+        File.WriteAllText(Path.Combine(Served, "CBTUpdates", "Engine.xml"), "<Engine><version>" & version & "</version><link>https://dalnofen.example/CBTUpdates/</link><dwlink>https://dalnofen.example/CBTUpdates/CBTSetup.exe</dwlink></Engine>")
+    End Sub
+
+    ''' <summary>
+    ''' Starts the maker's servers' stand-in on the names tests/run maps to this machine, serving Served
+    ''' (with an Engine.xml of the launcher's own version) and recording what is posted in ServerLog.
+    ''' </summary>
+    Public Function StartServer() As Process
+        If Directory.Exists(Served) Then Directory.Delete(Served, True)
+        File.Delete(ServerLog)
+        ServeVersion("3.3.0.0")
+        Dim prefixes() As String = {"http://127.0.0.1:8080/", "http://www.google.com:80/", "https://dalnofen.example:443/", "https://registration.example:443/",
+                                    "https://www.registration.example:443/", "https://www.productreg.example:443/"}
+        Dim arguments As String = String.Join(" ", {Path.Combine(BuildDir, "MakerServer.exe"), Served, ServerLog}.Concat(prefixes).Select(Function(a) ChrW(34) & a & ChrW(34)))
+        Dim server As Process = Process.Start(New ProcessStartInfo("mono", arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        server.StandardOutput.ReadLine()
+        Return server
+    End Function
+
     Public Sub RunSql(ByVal database As String, ByVal sql As String)
         Using cn As New SqliteConnection("Data Source=" & database)
             cn.Open()

@@ -37,19 +37,6 @@ Public Class LauncherTests
         Return level.OfType(Of ToolStripMenuItem).SelectMany(Function(i) {i}.Concat(MenuItems(i.DropDownItems)))
     End Function
 
-    ''' <summary>A .auth file as the author program makes it: a zip of exam.enc and author_db.mdb.</summary>
-    Private Shared Function MakeAuth(ByVal folderName As String, Optional ByVal withExamEnc As Boolean = True) As String
-        Dim source As String = Path.Combine(Path.GetTempPath(), "authsource")
-        If Directory.Exists(source) Then Directory.Delete(source, True)
-        Directory.CreateDirectory(source)
-        If withExamEnc Then File.WriteAllText(Path.Combine(source, "exam.enc"), folderName & "_1")
-        RunSql(Path.Combine(source, "author_db.mdb"), File.ReadAllText(Path.Combine(BuildDir, "author_db.sql")) & SampleData)
-        Dim auth As String = Path.Combine(Path.GetTempPath(), folderName.Split("_"c)(0) & ".auth")
-        File.Delete(auth)
-        Compression.ZipFile.CreateFromDirectory(source, auth)
-        Return auth
-    End Function
-
     ''' <summary>
     ''' Waits for the simulator the launcher starts and lets it run, then closes it as its user would; gives
     ''' its command line, and whether the launcher hid meanwhile.

@@ -46,6 +46,10 @@ Public Module modcon
     Public Sub Main(ByVal args() As String)
         Application.EnableVisualStyles()
         open_module(args(0))
+        If args.Length > 1 AndAlso args(1) = "sync" Then
+            sync_results()
+            Exit Sub
+        End If
         functoret_firstscreen(If(args.Length > 1, args(1), "")).Show()
         Application.Run()
     End Sub
@@ -201,6 +205,44 @@ Public Module modcon
         rdr.Close()
         Dim frmreport As New frmscorereportviewer(strres, strcatscores)
         frmreport.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Sends the module's results that the results server (gserverurl) has not had yet, one request a
+    ''' result, marks each one sent, and says how many went. A result that could not be sent stays for the
+    ''' next sync.
+    ''' </summary>
+    Public Sub sync_results()
+        If Not Net.NetworkInformation.NetworkInterface.GetIsNetworkAvailable Then
+            MsgBox("Please check your Internet connection", MsgBoxStyle.Information, "Sync Results with Server")
+            Exit Sub
+        End If
+        Dim intsent As Integer = 0
+        Try
+            For Each intresultid As Integer In functoret_qids("select ResultId from ExamResults where Synced is null or Synced = ?", False)
+                Dim values As New Specialized.NameValueCollection
+                Dim cmd As New OleDbCommand("select * from ExamResults where ResultId=?", con)
+                cmd.Parameters.AddWithValue("@ResultId", intresultid)
+                Dim rdr As OleDbDataReader = cmd.ExecuteReader()
+                rdr.Read()
+                For Each strfield As String In {"UserName", "ExamDate", "ExamTime", "ExamNum", "Grade", "Score", "MaxScore", "Result", "CatScores"}
+                    values.Add(strfield, CStr(rdr(strfield)))
+                Next
+                rdr.Close()
+                values.Add("module", IO.Path.GetFileName(App_path()))
+                Using client As New Net.WebClient
+                    client.UploadValues(gserverurl & "/sync_results.php", values)
+                End Using
+                cmd = New OleDbCommand("update ExamResults set Synced=? where ResultId=?", con)
+                cmd.Parameters.AddWithValue("@Synced", True)
+                cmd.Parameters.AddWithValue("@ResultId", intresultid)
+                cmd.ExecuteNonQuery()
+                intsent += 1
+            Next
+            MsgBox(intsent & " result(s) sent to the server", MsgBoxStyle.Information, "Sync Results with Server")
+        Catch ex As Net.WebException
+            MsgBox("The results server could not be reached. " & intsent & " result(s) sent; the others are kept for the next sync.", MsgBoxStyle.Information, "Sync Results with Server")
+        End Try
     End Sub
 
     ' The procedures below serve online exams (gblnexamonline), which nothing in this version starts.

@@ -1,0 +1,130 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports Examtestengine
+Imports Xunit
+
+''' <summary>
+''' The online jobs, with the network up in the test's namespace and the maker's servers' stand-in
+''' answering on this machine (tests/run maps their names here).
+''' </summary>
+Public Class OnlineTests
+    Implements IDisposable
+    Private Const Folder As String = "Networking Basics_Jane Doe_01-02-26"
+    Private ReadOnly Database As String
+    Private Server As Process
+
+    Public Sub New()
+        ResetProgramData()
+        TestModule.frmTestModule.addName = ""
+        Database = Path.Combine(MakeModule(Folder, SampleData), "author_db.mdb")
+        Network(True)
+        Server = StartServer()
+        gserverurl = "http://127.0.0.1:8080"
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CloseAll()
+        StopServer()
+        Network(False)
+    End Sub
+
+    Private Sub StopServer()
+        If Not Server.HasExited Then Server.Kill()
+        Server.WaitForExit()
+    End Sub
+
+    Private Function Posted() As String()
+        Return If(File.Exists(ServerLog), File.ReadAllLines(ServerLog), {})
+    End Function
+
+    <Fact>
+    Public Sub UpdateCheckOffersANewerVersionAndItsDownload()
+        ServeVersion("9.9.9.9")
+        File.WriteAllBytes(Path.Combine(Served, "CBTUpdates", "CBTSetup.exe"), New Byte(50000000) {})
+        Dim launcher = Show(New TestModule.frmTestModule)
+        Dim check = launcher.MainMenuStrip.Items.OfType(Of ToolStripMenuItem).Single(Function(i) i.Text = "Help").DropDownItems.OfType(Of ToolStripMenuItem).Single(Function(i) i.Name = "CheckForUpdatesToolStripMenuItem")
+        Assert.Equal("New Version Available!", check.Text)
+        Using dialogs As New Dialogs("Yes", "Cancel", "OK")
+            check.PerformClick()
+            Assert.Equal({"New version of CBT Exam Engine is available.Do you want to update now?", "Download Updates Downloading...", "Download cancelled by user"}, dialogs.Messages)
+        End Using
+        ServeVersion("3.3.0.0")
+        Using dialogs As New Dialogs()
+            check.PerformClick()
+            Assert.Equal({"You have latest CBT Exam Engine"}, dialogs.Messages)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ImportFromUrlDownloadsTheModuleAndImportsIt()
+        Directory.CreateDirectory(Path.Combine(Served, "modules"))
+        File.Copy(MakeAuth("Security_John Roe_03-04-26"), Path.Combine(Served, "modules", "Security.auth"))
+        Dim launcher = Show(New TestModule.frmTestModule)
+        Find(Of Button)(launcher, "cmdImportTestUrl").PerformClick()
+        Dim download = OpenForm(Of TestModule.frmDownloadTest)()
+        Using dialogs As New Dialogs("OK", "OK")
+            Find(download, "txtUrl").Text = "http://127.0.0.1:8080/modules/Missing.auth"
+            Find(Of Button)(download, "cmdDownload").PerformClick()
+            Find(download, "txtUrl").Text = "http://127.0.0.1:8080/modules/Security.auth"
+            Find(Of Button)(download, "cmdDownload").PerformClick()
+            Assert.Equal({"No test module (.auth file) could be downloaded from this URL.", "Test module added successfully."}, dialogs.Messages)
+        End Using
+        Assert.True(File.Exists(Path.Combine(ProgramData, "Security_John Roe_03-04-26", "author_db.mdb")))
+        Dim shown = OpenForm(Of TestModule.frmTestModule)()
+        Assert.Contains("Security", shown.dynamicTable.Controls.OfType(Of Label).Select(Function(l) l.Text.Trim))
+        Network(False)
+        Using dialogs As New Dialogs()
+            Find(Of Button)(shown, "cmdImportTestUrl").PerformClick()
+            Assert.Equal({"Please check your Internet connection"}, dialogs.Messages)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub HelpSaysSoWhenTheInternetDoesNotAnswer()
+        StopServer()
+        Dim launcher As TestModule.frmTestModule
+        Using dialogs As New Dialogs()
+            launcher = Show(New TestModule.frmTestModule)
+            Assert.Equal({"Index was outside the bounds of the array."}, dialogs.Messages)
+        End Using
+        Using dialogs As New Dialogs()
+            launcher.MainMenuStrip.Items.OfType(Of ToolStripMenuItem).Single(Function(i) i.Text = "Help").DropDownItems.OfType(Of ToolStripMenuItem).Single(Function(i) i.Text = "View Help").PerformClick()
+            Assert.Equal({"Please check your Internet connection"}, dialogs.Messages)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ClosingAScreenPostsTheUsageReportAndFailsSilently()
+        open_module(Folder)
+        Show(functoret_firstscreen("examprop")).Close()
+        Application.DoEvents()
+        Assert.Equal({"/myphp.php productidvalue=ExamSimulator&hname="}, Posted().Select(Function(p) p.Substring(0, p.IndexOf("hname=") + 6)))
+        StopServer()
+        Using dialogs As New Dialogs()
+            Show(functoret_firstscreen("examprop")).Close()
+            Application.DoEvents()
+            Assert.Empty(dialogs.Messages)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SyncSendsTheUnsentResultsAndKeepsThemWhenTheServerRefuses()
+        open_module(Folder)
+        RunSql(Database, "insert into ExamResults (UserName,ExamDate,ExamTime,ExamNum,Grade,Score,MaxScore,PassScore,Percentage,Result,PassPercentage,CatScores,Synced) values " &
+               "('default_user','1 Dec 2026','10:00:00','Exam1','Beginner',1,2,1,50,'Pass',50,'1#Routing#1|',0), ('default_user','2 Dec 2026','11:00:00','Exam2','Expert',2,2,1,100,'Pass',50,'',0)")
+        Using dialogs As New Dialogs()
+            sync_results()
+            sync_results()
+            Assert.Equal({"2 result(s) sent to the server", "0 result(s) sent to the server"}, dialogs.Messages)
+        End Using
+        Assert.Equal(2, Posted().Count(Function(p) p.StartsWith("/sync_results.php ") AndAlso p.Contains("UserName=default_user")))
+        RunSql(Database, "update ExamResults set Synced=0 where ResultId=1")
+        StopServer()
+        Using dialogs As New Dialogs()
+            sync_results()
+            Assert.Equal({"The results server could not be reached. 0 result(s) sent; the others are kept for the next sync."}, dialogs.Messages)
+        End Using
+        Assert.Equal(1L, Scalar(Database, "select count(*) from ExamResults where Synced=0"))
+    End Sub
+
+End Class
