@@ -73,19 +73,14 @@ Public Class frmexam
     Private Sub show_question(ByVal intindex As Integer)
         intcurques = intindex
         Dim intqid As Integer = lstqids(intindex)
-        Dim cmd As New OleDbCommand("select QName,QType,Subqtype from Questions where QId=?", con)
-        cmd.Parameters.AddWithValue("@QId", intqid)
-        Dim rdr As OleDbDataReader = cmd.ExecuteReader()
-        rdr.Read()
-        lblcaption.Text = rdr.Item(0)
-        Dim blnmultiple As Boolean = rdr.Item(1) = "M" OrElse (rdr.Item(1) <> "S" AndAlso rdr.Item(2) = "M")
-        rdr.Close()
+        lblcaption.Text = functoret_quesfield("QName")
+        Dim blnmultiple As Boolean = functoret_ismultiple(intqid)
 
         panelansoption.Controls.Clear()
         Dim selected As List(Of Integer) = functoret_qids("select Answer from AnsSelected where QId=?", intqid)
-        cmd = New OleDbCommand("select [Index],Answer from Answers where QId=? order by [Index]", con)
+        Dim cmd As New OleDbCommand("select [Index],Answer from Answers where QId=? order by [Index]", con)
         cmd.Parameters.AddWithValue("@QId", intqid)
-        rdr = cmd.ExecuteReader()
+        Dim rdr As OleDbDataReader = cmd.ExecuteReader()
         Dim introw As Integer = 0
         While rdr.Read()
             Dim answer As ButtonBase
@@ -328,15 +323,22 @@ Public Class frmexam
     Private Function functoret_iscorrect(ByVal intqid As Integer) As Boolean
         Dim correct As List(Of Integer) = functoret_qids("select [Index] from Answers where QId=? and CorrectAns=yes order by [Index]", intqid)
         Dim selected As List(Of Integer) = functoret_qids("select Answer from AnsSelected where QId=?", intqid)
+        If selected.Count = 0 OrElse correct.Count = 0 Then Return False
+        If functoret_ismultiple(intqid) Then Return selected.Count = correct.Count AndAlso correct.All(Function(c) selected.Contains(c))
+        Return selected(0) = correct(0)
+    End Function
+
+    ''' <summary>
+    ''' A multiple-answer question: QType M, or an HT/PDF question whose Subqtype is M.
+    ''' </summary>
+    Private Function functoret_ismultiple(ByVal intqid As Integer) As Boolean
         Dim cmd As New OleDbCommand("select QType,Subqtype from Questions where QId=?", con)
         cmd.Parameters.AddWithValue("@QId", intqid)
         Dim rdr As OleDbDataReader = cmd.ExecuteReader()
         rdr.Read()
         Dim blnmultiple As Boolean = rdr.Item(0) = "M" OrElse (rdr.Item(0) <> "S" AndAlso rdr.Item(1) = "M")
         rdr.Close()
-        If selected.Count = 0 OrElse correct.Count = 0 Then Return False
-        If blnmultiple Then Return selected.Count = correct.Count AndAlso correct.All(Function(c) selected.Contains(c))
-        Return selected(0) = correct(0)
+        Return blnmultiple
     End Function
 
     Private Sub add_incorrect(ByVal intqid As Integer)
