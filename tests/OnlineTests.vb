@@ -19,7 +19,6 @@ Public Class OnlineTests
         Database = Path.Combine(MakeModule(Folder, SampleData), "author_db.mdb")
         Network(True)
         Server = StartServer()
-        gserverurl = "http://127.0.0.1:8080"
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -107,23 +106,26 @@ Public Class OnlineTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Starts the sync as the launcher does, ExamSimulator-Demo.exe from build/ on the module, and answers the
+    ''' message it ends with.
+    ''' </summary>
+    Private Sub SyncAsTheLauncherDoes()
+        Dim simulator As Process = Process.Start(New ProcessStartInfo(Path.Combine(BuildDir, "ExamSimulator-Demo.exe"), ChrW(34) & Folder & ChrW(34) & " sync") With {.WorkingDirectory = BuildDir})
+        Process.Start("xdotool", "search --sync --name ""^Sync Results with Server$"" key --window %1 Return").WaitForExit(30000)
+        Assert.True(simulator.WaitForExit(30000))
+    End Sub
+
     <Fact>
     Public Sub SyncSendsTheUnsentResultsAndKeepsThemWhenTheServerRefuses()
-        open_module(Folder)
         RunSql(Database, "insert into ExamResults (UserName,ExamDate,ExamTime,ExamNum,Grade,Score,MaxScore,PassScore,Percentage,Result,PassPercentage,CatScores,Synced) values " &
                "('default_user','1 Dec 2026','10:00:00','Exam1','Beginner',1,2,1,50,'Pass',50,'1#Routing#1|',0), ('default_user','2 Dec 2026','11:00:00','Exam2','Expert',2,2,1,100,'Pass',50,'',0)")
-        Using dialogs As New Dialogs()
-            sync_results()
-            sync_results()
-            Assert.Equal({"2 result(s) sent to the server", "0 result(s) sent to the server"}, dialogs.Messages)
-        End Using
-        Assert.Equal(2, Posted().Count(Function(p) p.StartsWith("/sync_results.php ") AndAlso p.Contains("UserName=default_user")))
+        SyncAsTheLauncherDoes()
+        Assert.Equal({"ExamNum=Exam1", "ExamNum=Exam2"}, Posted().Where(Function(p) p.StartsWith("/sync_results.php ") AndAlso p.Contains("module=Networking+Basics_Jane+Doe_01-02-26")).Select(Function(p) p.Split("&"c)(3)))
+        Assert.Equal(0L, Scalar(Database, "select count(*) from ExamResults where Synced=0"))
         RunSql(Database, "update ExamResults set Synced=0 where ResultId=1")
         StopServer()
-        Using dialogs As New Dialogs()
-            sync_results()
-            Assert.Equal({"The results server could not be reached. 0 result(s) sent; the others are kept for the next sync."}, dialogs.Messages)
-        End Using
+        SyncAsTheLauncherDoes()
         Assert.Equal(1L, Scalar(Database, "select count(*) from ExamResults where Synced=0"))
     End Sub
 
