@@ -128,6 +128,22 @@ Public Class LauncherTests
     End Sub
 
     <Fact>
+    Public Sub ACancelledRemoveKeepsItsRowSelectedAndAReloadKeepsTheLayout()
+        MakeModule("Alpha_Ann_01-01-26")
+        MakeModule("Security_John Roe_03-04-26")
+        Dim shown = Launcher()
+        Dim layout = Function() String.Join(" ", shown.dynamicTable.Controls.Cast(Of Control).Select(Function(c) c.Bounds.ToString()))
+        Dim atStart As String = layout()
+        Using dialogs As New Dialogs("Cancel", "Cancel")
+            Button(shown, "Remove Test", 0).PerformClick()
+            MenuItem(shown, "Remove Test Module").PerformClick()
+            Assert.Contains("remove" & Rows(shown)(0) & "?", dialogs.Messages(1))
+        End Using
+        Assert.Equal(atStart, layout())
+        Assert.Single(shown.Controls.Find("TableControls1", True))
+    End Sub
+
+    <Fact>
     Public Sub StartTestRunsTheSimulatorOnTheModuleWhileTheLauncherHides()
         MakeModule("Networking Basics_Jane Doe_01-02-26", SampleData)
         Dim shown = Launcher()

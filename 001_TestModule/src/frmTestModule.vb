@@ -807,6 +807,7 @@ Public Class frmTestModule
 
             myprocess.StartInfo.UseShellExecute = True
             myprocess.Start()
+            Application.DoEvents()
             myprocess.WaitForExit()
             myprocess.Close()
         Catch
@@ -826,6 +827,7 @@ Public Class frmTestModule
 
             myprocess.StartInfo.UseShellExecute = True
             myprocess.Start()
+            Application.DoEvents()
             myprocess.WaitForExit()
             myprocess.Close()
         Catch
@@ -843,6 +845,7 @@ Public Class frmTestModule
 
             myprocess.StartInfo.UseShellExecute = True
             myprocess.Start()
+            Application.DoEvents()
             myprocess.WaitForExit()
             myprocess.Close()
         Catch
@@ -895,6 +898,7 @@ Public Class frmTestModule
         cn.Close()
         Dim msgresult As New MsgBoxResult
         msgresult = MsgBox("All file for the test module will be removed premanently. Do you want to remove" & examTitle & "? ", MsgBoxStyle.OkCancel, "Remove Test Module")
+        radioSelectExam = radioSelectExam - 1
         If msgresult = MsgBoxResult.Ok Then
             Try
                 Directory.Delete(examLocation & "\Reports", True)
@@ -1090,6 +1094,7 @@ Public Class frmTestModule
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub AdjustTablepanel2()
+        Panel2.Controls.RemoveByKey("TableControls1")
         Dim tblconrols As New TableLayoutPanel
         tblconrols.Location = New Point(30, 150)
         tblconrols.Name = "TableControls1"
@@ -1142,6 +1147,8 @@ Public Class frmTestModule
         dynamicTable.ColumnCount = 6
         dynamicTable.RowCount = ExNum
         dynamicTable.Dock = DockStyle.Fill
+        dynamicTable.ColumnStyles.Clear()
+        dynamicTable.RowStyles.Clear()
         dynamicTable.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 6))
         dynamicTable.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 65))
         dynamicTable.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 35))
@@ -1530,6 +1537,7 @@ Public Class frmTestModule
             myprocess.StartInfo.FileName = ProcessPath
 
             myprocess.Start()
+            Application.DoEvents()
             myprocess.WaitForExit()
             myprocess.Close()
         Catch
