@@ -169,29 +169,38 @@ Public Class SimulatorTests
     <Fact>
     Public Sub EndExamScoresStoresTheResultAndShowsTheSummary()
         Dim exam = ExamScreen("Exam1")
+        Assert.Equal("Networking Basics Practice Tests", Find(exam, "lblexamtitle").Text)
+        Dim started As String = gstrExamDate & " " & gstrExamTime
+        Threading.Thread.Sleep(1100)
         Choose(exam, "OSPF")
         Find(Of Button)(exam, "butnext").PerformClick()
         Choose(exam, "10.0.0.0/8", "8.8.8.0/24", "192.168.0.0/16")
         Using New Dialogs("Yes", "Cancel")
             Find(Of Button)(exam, "butexit").PerformClick()
         End Using
-        Assert.Equal("default_user#Exam1#1#2#1#50#Pass#Beginner", String.Join("#", Scalar(Database, "select UserName||'#'||ExamNum||'#'||Score||'#'||MaxScore||'#'||PassScore||'#'||Percentage||'#'||Result||'#'||Grade from ExamResults")))
+        Assert.Equal("default_user#NB-101#1#2#1#50#Pass#Beginner", String.Join("#", Scalar(Database, "select UserName||'#'||ExamNum||'#'||Score||'#'||MaxScore||'#'||PassScore||'#'||Percentage||'#'||Result||'#'||Grade from ExamResults")))
         Assert.Equal("1#Routing#1|", Scalar(Database, "select CatScores from ExamResults"))
         Assert.Equal(2L, Scalar(Database, "select QId from incorrectquesexam"))
         Assert.Equal(0L, Scalar(Database, "select count(*) from Question_status"))
+        Assert.Equal(started, Scalar(Database, "select ExamDate||' '||ExamTime from ExamResults"))
         Assert.NotNull(OpenForm(Of frmcatsubcatscore)())
         Assert.NotNull(OpenForm(Of frmmode)())
+        Dim report = OpenForm(Of frmscorereportviewer)()
+        Assert.Equal(started & " NB-101", Find(report, "lbldate").Text & " " & Find(report, "lbltime").Text & " " & Find(report, "lblexamnum").Text)
+        report.Close()
+        Assert.Null(OpenForm(Of frmscorereportviewer)())
     End Sub
 
     <Fact>
     Public Sub FlashCardsAndNotesShowTheQuestionsExtras()
         Dim exam = ExamScreen("Exam2")
-        Using dialogs As New Dialogs("OK", "OK:Layer 2 is data link", "Close")
+        Using dialogs As New Dialogs("OK", "OK:Layer 2 is data link", "Cancel", "Close")
             Find(Of Button)(exam, "butflashcard").PerformClick()
+            Find(Of Button)(exam, "butnotes").PerformClick()
             Find(Of Button)(exam, "butnotes").PerformClick()
             Find(Of Button)(exam, "butaudflashcard").PerformClick()
             Assert.Equal("Layer 2.", dialogs.Messages(0))
-            Assert.EndsWith(Folder & "\switch.mp4", dialogs.Messages(2))
+            Assert.EndsWith(Folder & "\switch.mp4", dialogs.Messages(3))
         End Using
         Assert.Equal("Layer 2 is data link", Scalar(Database, "select Notes from QuesNotes where QId=3"))
     End Sub

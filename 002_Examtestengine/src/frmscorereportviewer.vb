@@ -11,7 +11,6 @@ Public Class frmscorereportviewer
     End Sub
     Private Sub frmscorereportviewer_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         display_content_inrichtextbox()
-        Dispose(False)
     End Sub
     Private Sub display_content_inrichtextbox()
         Dim strdisp As String = ""

@@ -25,7 +25,7 @@ Public Class frmexam
         Else
             piclogo.Image = Image.FromFile(IO.Path.GetFullPath(My.Application.Info.DirectoryPath & "\banner.png"))
         End If
-        lblexamtitle.Text = Me.Text
+        lblexamtitle.Text = gstrExamName
         WebBrowser1.Visible = False
         lblcaption.Visible = True
         lblcaption.AutoSize = True
@@ -271,6 +271,8 @@ Public Class frmexam
         Dim strnotes As String = If(rdr.Read(), CStr(rdr.Item(0)), "")
         rdr.Close()
         strnotes = InputBox("Notes for question " & intqid, "Notes", strnotes)
+        ' InputBox gives "" on Cancel, which keeps the note as it was.
+        If strnotes = "" Then Exit Sub
         cmd = New OleDbCommand("delete from QuesNotes where QId=?", con)
         cmd.Parameters.AddWithValue("@QId", intqid)
         cmd.ExecuteNonQuery()
@@ -406,12 +408,10 @@ Public Class frmexam
             rdrcat.Close()
         Next
 
-        Dim strdate As String = DateTime.Now.ToString("d MMM yyyy")
-        Dim strtime As String = DateTime.Now.ToString("HH:mm:ss")
         Dim struser As String = If(gstrsuser = "", "default_user", gstrsuser)
         Dim intpassscore As Integer = intmaxscore * intpassper \ 100
         Dim cmdres As New OleDbCommand("insert into ExamResults (UserName,ExamDate,ExamTime,ExamNum,Grade,Score,MaxScore,PassScore,Percentage,Result,PassPercentage,CatScores,Synced) values (?,?,?,?,?,?,?,?,?,?,?,?,?)", con)
-        For Each value As Object In {struser, strdate, strtime, Me.Text, strgrade, intscore, intmaxscore, intpassscore, intper, strresult, intpassper, strcatscores, False}
+        For Each value As Object In {struser, gstrExamDate, gstrExamTime, gstrexamcode, strgrade, intscore, intmaxscore, intpassscore, intper, strresult, intpassper, strcatscores, False}
             cmdres.Parameters.AddWithValue("?", value)
         Next
         cmdres.ExecuteNonQuery()
