@@ -5,6 +5,8 @@
 ' httplistener folder. Each request is served on its own thread, so one a client abandons holds up none.
 '   MakerServer.exe <folder> <log> <prefix> [<prefix> ...]
 Module MakerServer
+    Private ReadOnly LogWriting As New Object
+
     Sub Main(ByVal args() As String)
         Dim listener As New Net.HttpListener
         For Each prefix As String In args.Skip(2)
@@ -25,7 +27,7 @@ Module MakerServer
             If context.Request.HttpMethod = "POST" Then
                 Using reader As New IO.StreamReader(context.Request.InputStream)
                     Dim line As String = path & " " & reader.ReadToEnd() & vbLf
-                    SyncLock log
+                    SyncLock LogWriting
                         IO.File.AppendAllText(log, line)
                     End SyncLock
                 End Using
