@@ -23,7 +23,7 @@ Public Class Dialogs
             Dim text = dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             Dim controls = All(dialog)
             If text Is Nothing Then
-                Messages.Add(String.Join(" ", {dialog.Text}.Concat(controls.OfType(Of Label).Select(Function(l) l.Text))))
+                Messages.Add(String.Join(" ", {dialog.Text}.Concat(controls.OfType(Of Label).Select(Function(l) l.Text)).Concat(controls.OfType(Of TextBox).Where(Function(t) t.ReadOnly).Select(Function(t) t.Text))))
             Else
                 Messages.Add(CStr(text.GetValue(dialog)))
             End If

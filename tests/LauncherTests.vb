@@ -230,6 +230,7 @@ Public Class LauncherTests
             MenuItem(shown, "Disclaimer").PerformClick()
             Assert.StartsWith("About Computer Based Test Software Version : 3.3.0.0", dialogs.Messages(0))
             Assert.StartsWith("Disclaimer", dialogs.Messages(1))
+            Assert.Contains("without warranty", dialogs.Messages(1))
         End Using
     End Sub
 

@@ -32,6 +32,11 @@ Partial Class EULA
         Me.txtDisclaimer.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.txtDisclaimer.Size = New System.Drawing.Size(496, 316)
         Me.txtDisclaimer.TabIndex = 0
+        Me.txtDisclaimer.Text = "Computer Based Test Software and the test modules it runs are provided ""as is"", " & _
+    "without warranty of any kind, express or implied." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
+    "Scores and results are for practice only and certify no skill or qualification." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
+    "The maker is not liable for any loss or damage arising from the use of this program, " & _
+    "its test modules or their results."
         '
         'cmdOK
         '
