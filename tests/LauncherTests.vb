@@ -67,7 +67,10 @@ Public Class LauncherTests
 
     <Fact>
     Public Sub StartListsTheInstalledModules()
+        Assert.Empty(Rows(Launcher()))
+        CloseAll()
         MakeModule("Networking Basics_Jane Doe_01-02-26")
+        MakeModule("Broken")
         MakeModule("Security_John Roe_03-04-26")
         Dim shown = Launcher()
         Assert.Equal({"Networking Basics", "Jane Doe", "01-02-26", "Security", "John Roe", "03-04-26"}, Rows(shown))
@@ -96,23 +99,32 @@ Public Class LauncherTests
 
     <Fact>
     Public Sub ImportRefusesAFileWithoutExamEncAndAsksBeforeReplacing()
-        MakeModule("Networking Basics_Jane Doe_01-02-26")
-        File.WriteAllText(Path.Combine(ProgramData, "Networking Basics_Jane Doe_01-02-26", "kept.txt"), "")
+        Dim folder As String = MakeModule("Networking Basics_Jane Doe_01-02-26")
+        File.WriteAllText(Path.Combine(folder, "kept.txt"), "")
         Dim shown = Launcher()
-        Using dialogs As New Dialogs("Open:" & MakeAuth("Networking Basics_Jane Doe_01-02-26"), "Cancel", "OK", "Open:" & MakeAuth("Broken_X_01-01-26", False), "OK", "Cancel", "OK")
+        Dim auth As String = MakeAuth("Networking Basics_Jane Doe_01-02-26")
+        Using dialogs As New Dialogs("Open:" & auth, "Cancel", "OK", "Open:" & MakeAuth("Broken_X_01-01-26", False), "OK", "Cancel", "OK")
             Find(Of Button)(shown, "cmdImportTest").PerformClick()
             Find(Of Button)(shown, "cmdImportTest").PerformClick()
             Find(Of Button)(shown, "cmdImportTest").PerformClick()
             Assert.Equal({"Exam already exists. Do you want to replace the exam? All previous results will be lost.", "Exam replacing cancelled",
                           "Please select .auth file for test module.", "Add test module operation cancelled."}, dialogs.Messages.Where(Function(m) Not m.StartsWith("Select")))
         End Using
-        Assert.True(File.Exists(Path.Combine(ProgramData, "Networking Basics_Jane Doe_01-02-26", "kept.txt")))
+        Assert.True(File.Exists(Path.Combine(folder, "kept.txt")))
+        Directory.Delete(Path.Combine(folder, "Reports"))
+        Using dialogs As New Dialogs("Open:" & auth, "OK", "OK")
+            Find(Of Button)(shown, "cmdImportTest").PerformClick()
+            Assert.Equal("Test module added successfully.", dialogs.Messages.Last())
+            Assert.Equal(3, dialogs.Messages.Count)
+        End Using
+        Assert.False(File.Exists(Path.Combine(folder, "kept.txt")))
+        Assert.True(Directory.Exists(Path.Combine(folder, "Reports")))
     End Sub
 
     <Fact>
     Public Sub RemoveDeletesTheModuleButNotTheDemo()
         MakeModule("Demo_Ellerix_06-04-21")
-        MakeModule("Security_John Roe_03-04-26")
+        Directory.Delete(Path.Combine(MakeModule("Security_John Roe_03-04-26"), "Reports"))
         Dim shown = Launcher()
         Dim demo As Integer = Rows(shown).IndexOf("Demo") \ 3
         Assert.False(Button(shown, "Remove Test", demo).Enabled)

@@ -38,7 +38,7 @@ Public Class OnlineTests
 
     <Fact>
     Public Sub UpdateCheckOffersANewerVersionAndItsDownload()
-        ServeVersion("9.9.9.9")
+        ServeVersion("3.10.0.0")
         File.WriteAllBytes(Path.Combine(Served, "CBTUpdates", "CBTSetup.exe"), New Byte(50000000) {})
         Dim launcher = Show(New TestModule.frmTestModule)
         Dim check = launcher.MainMenuStrip.Items.OfType(Of ToolStripMenuItem).Single(Function(i) i.Text = "Help").DropDownItems.OfType(Of ToolStripMenuItem).Single(Function(i) i.Name = "CheckForUpdatesToolStripMenuItem")
@@ -84,12 +84,28 @@ Public Class OnlineTests
         Dim launcher As TestModule.frmTestModule
         Using dialogs As New Dialogs()
             launcher = Show(New TestModule.frmTestModule)
-            Assert.Equal({"Index was outside the bounds of the array."}, dialogs.Messages)
+            Assert.Empty(dialogs.Messages)
         End Using
         Using dialogs As New Dialogs()
             launcher.MainMenuStrip.Items.OfType(Of ToolStripMenuItem).Single(Function(i) i.Text = "Help").DropDownItems.OfType(Of ToolStripMenuItem).Single(Function(i) i.Text = "View Help").PerformClick()
             Assert.Equal({"Please check your Internet connection"}, dialogs.Messages)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub AdminLoginSaysSoWhenTheServerGivesNoAnswer()
+        open_module(Folder)
+        Dim config As New Xml.XmlDocument
+        config.Load(Path.Combine(BuildDir, "ExamSimulator-Demo.exe.config"))
+        gserverurl = config.SelectSingleNode("//add[@key='gserverurl']/@value").Value
+        Dim login = Show(New frmadminlogindetails)
+        Find(login, "txtemailid").Text = "admin@example.org"
+        Find(login, "txtpassword").Text = "secret1"
+        Using dialogs As New Dialogs()
+            Find(Of Button)(login, "butenter").PerformClick()
+            Assert.StartsWith("Login failed", dialogs.Messages.Single())
+        End Using
+        Assert.Contains("/desktop_login.php &uemail=admin@example.org&pwd=secret1", Posted())
     End Sub
 
     <Fact>

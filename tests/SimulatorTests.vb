@@ -81,9 +81,11 @@ Public Class SimulatorTests
     End Sub
 
     <Fact>
-    Public Sub ExamsEnabledAndFinalExamFlagNarrowTheChoices()
-        RunSql(Database, "update AdminConfig set ExamsEnabled='2', FinalExam=0")
+    Public Sub AdminConfigNarrowsTheModesAndTheExams()
+        RunSql(Database, "update AdminConfig set ExamsEnabled='2', FinalExam=0, LearnMode=0")
         Dim mode = ModeScreen()
+        Assert.False(Find(Of RadioButton)(mode, "rdolearnmode").Checked)
+        Assert.True(Find(Of RadioButton)(mode, "rdoexammode").Checked)
         Find(Of RadioButton)(mode, "rdoexammode").PerformClick()
         Assert.Equal({False, True, False}, Choices(mode).Take(3).Select(Function(r) r.Enabled))
     End Sub
@@ -206,6 +208,22 @@ Public Class SimulatorTests
     End Sub
 
     <Fact>
+    Public Sub ScheduledStartCountsDownAcrossTheHour()
+        Dim start As DateTime = DateTime.Now.AddMinutes(60.5)
+        If start.Date <> DateTime.Today Then Return ' a start time of day can't lie past midnight
+        RunSql(Database, "update AdminConfig set Enablescheduletime=1, starttime='" & start.ToString("hh:mm:ss tt") & "'")
+        StartExam("Exam1").Dispose()
+        Dim instructions = OpenForm(Of frminstructions)()
+        Raise(Find(instructions, "lblstartexam"))
+        Assert.Equal("01:00:59", Find(instructions, "lbltime").Text)
+        Dim timer = instructions.GetType().GetProperty("Timer1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(instructions)
+        For second As Integer = 1 To 60
+            GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(timer, {EventArgs.Empty})
+        Next
+        Assert.Equal("00:59:59", Find(instructions, "lbltime").Text)
+    End Sub
+
+    <Fact>
     Public Sub TimerPausesAndEndsTheExamAtZero()
         RunSql(Database, "update AdminConfig set MaxTime=0")
         Dim exam = ExamScreen("Exam1")
@@ -293,13 +311,38 @@ Public Class SimulatorTests
         Find(Of Button)(mode, "butnext").PerformClick()
         Assert.Null(OpenForm(Of frmsettings)())
         rows(0).Selected = True
-        Using dialogs As New Dialogs("Cancel")
+        IO.Directory.CreateDirectory(IO.Path.Combine(ProgramData, Folder, "percscale.png"))
+        Using dialogs As New Dialogs("OK", "Cancel")
             Find(Of Button)(results, "butview").PerformClick()
-            Assert.Equal("Save As", dialogs.Messages.Single().Split(" "c)(0) & " " & dialogs.Messages.Single().Split(" "c)(1))
+            Assert.StartsWith("The percentage scale could not be saved", dialogs.Messages(0))
+            Assert.Equal("Save As", dialogs.Messages(1).Split(" "c)(0) & " " & dialogs.Messages(1).Split(" "c)(1))
         End Using
         Dim report = OpenForm(Of frmscorereportviewer)()
         Assert.Contains("Switching", Find(report, "RichTextBox1").Text)
         Assert.Equal("Score Obtained: 2", Find(report, "lblscoreobt").Text)
+    End Sub
+
+    <Fact>
+    Public Sub CustomExamKeepsItsSelectionAcrossSavesAndRefusesATakenName()
+        Dim custom = Show(New frmcustomizeexam("a", 0, ""))
+        Dim rows = Find(Of DataGridView)(custom, "datagrdcustomize").Rows
+        Using dialogs As New Dialogs()
+            Find(custom, "txtexamname").Text = "Routing Only"
+            rows(0).Cells(4).Value = True
+            Find(Of Button)(custom, "butsave").PerformClick()
+            rows(1).Cells(4).Value = True
+            Find(Of Button)(custom, "butsave").PerformClick()
+            Assert.Equal({"Saved", "Updated"}, dialogs.Messages)
+        End Using
+        Assert.Equal({1, 2}, functoret_qids("select Qid from Cust_Ques_Exam where custexamind=1 order by Qid"))
+        RunSql(Database, "insert into User_Cust_Exam values (2, 'Switching Only')")
+        Dim other = Show(New frmcustomizeexam("e", 2, "Switching Only"))
+        Using dialogs As New Dialogs()
+            Find(other, "txtexamname").Text = "routing only"
+            Find(Of Button)(other, "butsave").PerformClick()
+            Assert.Equal({"Exam Name already exist give different name"}, dialogs.Messages)
+        End Using
+        Assert.Equal("Switching Only", Scalar(Database, "select custexamname from User_Cust_Exam where custexamind=2"))
     End Sub
 
     <Fact>

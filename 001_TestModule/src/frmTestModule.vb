@@ -105,7 +105,7 @@ Public Class frmTestModule
         For Each dirinfo In dirs
             Dim FileDirectory As String = ""
             FileDirectory = dirinfo.FullName + "\exam.enc"
-            If File.Exists(FileDirectory) Then
+            If File.Exists(FileDirectory) AndAlso dirinfo.Name.Split("_").Length >= 3 Then
 
                 Examid += 1
                 Try
@@ -156,7 +156,7 @@ Public Class frmTestModule
         For Each dirinfo In dirs
             Dim FileDirectory As String = ""
             FileDirectory = dirinfo.FullName + "\Notes.enc"
-            If File.Exists(FileDirectory) Then
+            If File.Exists(FileDirectory) AndAlso dirinfo.Name.Split("_").Length >= 3 Then
 
                 Examid += 1
                 Try
@@ -337,6 +337,7 @@ Public Class frmTestModule
             GetSr = drSr(0)
         End While
         cn.Close()
+        If rownum = 0 Then Exit Sub 'no exam to select
         If addName = "" Then
             radioSelectExam = 0
             rdoExam(radioSelectExam).Checked = True
@@ -901,8 +902,8 @@ Public Class frmTestModule
         radioSelectExam = radioSelectExam - 1
         If msgresult = MsgBoxResult.Ok Then
             Try
-                Directory.Delete(examLocation & "\Reports", True)
-                Directory.Delete(examLocation & "\results", True)
+                If Directory.Exists(examLocation & "\Reports") Then Directory.Delete(examLocation & "\Reports", True)
+                If Directory.Exists(examLocation & "\results") Then Directory.Delete(examLocation & "\results", True)
                 Directory.Delete(examLocation, True)
                 MsgBox("Test module removed successfully", MsgBoxStyle.Information, "Remove Test Module")
                 RemoveControls()
@@ -1278,8 +1279,8 @@ Public Class frmTestModule
                         strmsg = MsgBox("Exam already exists. Do you want to replace the exam? All previous results will be lost.", vbOKCancel, "Replace Exam")
                         If strmsg = MsgBoxResult.Ok Then
                             Try
-                                Directory.Delete(directoryName + "\Reports", True)
-                                Directory.Delete(directoryName + "\results", True)
+                                If Directory.Exists(directoryName + "\Reports") Then Directory.Delete(directoryName + "\Reports", True)
+                                If Directory.Exists(directoryName + "\results") Then Directory.Delete(directoryName + "\results", True)
                                 Directory.Delete(directoryName, True)
                                 Directory.CreateDirectory(directoryName)
                                 Dim d = New DirectoryInfo(newDir)
@@ -1294,6 +1295,10 @@ Public Class frmTestModule
                                 Directory.CreateDirectory(directoryName + "\results")
                             Catch ex As Exception
                                 MsgBox("Some Files of the test modules are locked, please restart Exam Engine to replace the Test Module.")
+                                If (Directory.Exists(tempdir)) Then
+                                    Directory.Delete(tempdir, True)
+                                End If
+                                Exit Sub
                             End Try
                         Else
                             MsgBox("Exam replacing cancelled", MsgBoxStyle.Information, "Exam Already Exists")
@@ -1387,6 +1392,7 @@ Public Class frmTestModule
             g.DrawImage(image, 0, 0, targetWidth, targetHeight)
         End Using
         Dim bmp As New Bitmap(target)
+        target.Dispose()
         Return bmp
     End Function
 
@@ -1476,6 +1482,8 @@ Public Class frmTestModule
                     If File.Exists(Latest) Then
                         File.Delete(Latest)
                     End If
+                Else
+                    Return False 'the update file could not be downloaded
                 End If
 
                 Dim SoftwareVer As String = ""
@@ -1485,9 +1493,9 @@ Public Class frmTestModule
                 Dim ar_line2() As String
                 ar_line1 = Split(Trim(version), ".")
                 ar_line2 = Split(Trim(myversion), ".")
-                SoftwareVer = Trim(ar_line1(0)) + Trim(ar_line1(1)) + Trim(ar_line1(2)) + Trim(ar_line1(3))
-                AppVer = Trim(ar_line2(0)) + Trim(ar_line2(1)) + Trim(ar_line2(2)) + Trim(ar_line2(3))
-                If SoftwareVer > AppVer Then
+                SoftwareVer = Trim(ar_line1(0)) + "." + Trim(ar_line1(1)) + "." + Trim(ar_line1(2)) + "." + Trim(ar_line1(3))
+                AppVer = Trim(ar_line2(0)) + "." + Trim(ar_line2(1)) + "." + Trim(ar_line2(2)) + "." + Trim(ar_line2(3))
+                If New Version(SoftwareVer) > New Version(AppVer) Then 'compared part by part as numbers
                     'There is an update available
                     Return True
                 Else
@@ -1670,11 +1678,13 @@ Public Class frmTestModule
 
             If openfileDialog1.FileName <> "" Then
                 Dim sourceImage As Image = Image.FromFile(openfileDialog1.FileName)
-                Dim BNW As Image = New Bitmap(ResizeImage(sourceImage, New Size(1242, 97)))
+                Dim BNW As Image = ResizeImage(sourceImage, New Size(1242, 97))
                 Dim nImage As Bitmap = New Bitmap(BNW)
                 Dim BitMap1 As Bitmap = New Bitmap(nImage)
 
                 nImage.Dispose()
+                BNW.Dispose()
+                sourceImage.Dispose()
 
                 Dim print As Bitmap = New Bitmap(BitMap1)
                 BitMap1.Dispose()
@@ -1805,11 +1815,13 @@ Public Class frmTestModule
 
             If openfileDialog1.FileName <> "" Then
                 Dim sourceImage As Image = Image.FromFile(openfileDialog1.FileName)
-                Dim BNW As Image = New Bitmap(ResizeImage(sourceImage, New Size(1242, 110)))
+                Dim BNW As Image = ResizeImage(sourceImage, New Size(1242, 110))
                 Dim nImage As Bitmap = New Bitmap(BNW)
                 Dim BitMap1 As Bitmap = New Bitmap(nImage)
 
                 nImage.Dispose()
+                BNW.Dispose()
+                sourceImage.Dispose()
 
                 Dim print As Bitmap = New Bitmap(BitMap1)
                 BitMap1.Dispose()
@@ -1938,11 +1950,13 @@ Public Class frmTestModule
 
             If openfileDialog1.FileName <> "" Then
                 Dim sourceImage As Image = Image.FromFile(openfileDialog1.FileName)
-                Dim BNW As Image = New Bitmap(ResizeImage(sourceImage, New Size(1242, 110)))
+                Dim BNW As Image = ResizeImage(sourceImage, New Size(1242, 110))
                 Dim nImage As Bitmap = New Bitmap(BNW)
                 Dim BitMap1 As Bitmap = New Bitmap(nImage)
 
                 nImage.Dispose()
+                BNW.Dispose()
+                sourceImage.Dispose()
 
                 Dim print As Bitmap = New Bitmap(BitMap1)
                 BitMap1.Dispose()

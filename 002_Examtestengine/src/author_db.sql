@@ -1,5 +1,6 @@
 -- author_db.mdb: a test module's database, as the simulator reads it. Jet's Yes/No columns are
--- YESNO (read back as Boolean), its Integer columns SMALLINT. Columns read by number keep their places:
+-- YESNO (read back as Boolean), its Integer columns SMALLINT; a name Jet compares without case is
+-- COLLATE NOCASE. Columns read by number keep their places:
 -- AdminConfig's 20 is the default-user flag, Cand_Details' 1, 2 and 4 the name, email and admin id.
 CREATE TABLE AdminConfig ([Index] INTEGER, ExamName TEXT, ExamNum TEXT, Etype TEXT, LearnMode YESNO, ExamMode YESNO,
     Exams SMALLINT, ExamsEnabled TEXT, NofQues SMALLINT, MaxTime SMALLINT, PassPercentage SMALLINT, BeginScore SMALLINT,
@@ -28,6 +29,6 @@ CREATE TABLE Singuser_login (id INTEGER, username TEXT);
 CREATE TABLE admin_login (useremailid TEXT, userpass TEXT, logged YESNO);
 CREATE TABLE user_font (exammode YESNO);
 INSERT INTO user_font VALUES (0);
-CREATE TABLE User_Cust_Exam (custexamind INTEGER, custexamname TEXT);
+CREATE TABLE User_Cust_Exam (custexamind INTEGER, custexamname TEXT COLLATE NOCASE);
 CREATE TABLE Cust_Ques_Exam (Qid INTEGER, catind INTEGER, custexamind INTEGER);
 CREATE TABLE Tbl_Examgrouplink (groupname TEXT, candid INTEGER, typeid TEXT, examname TEXT, subtestname TEXT);

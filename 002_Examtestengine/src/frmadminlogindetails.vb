@@ -105,7 +105,7 @@ Public Class frmadminlogindetails
                 Return
             End If
         Catch ex As Exception
-
+            MsgBox("Login failed: " & ex.Message, MsgBoxStyle.Exclamation, "Login")
         End Try
 
     End Sub
@@ -114,17 +114,20 @@ Public Class frmadminlogindetails
         Dim cmdtst As OleDbCommand = New OleDbCommand("select * from admin_login where useremailid=?", con)
         cmdtst.Parameters.AddWithValue("?", txtemailid.Text)
         Dim dr As OleDbDataReader = cmdtst.ExecuteReader
-        If Not dr.HasRows Then
+        blnexists = dr.HasRows
+        dr.Close()
+        If Not blnexists Then
+            ' Only a salted hash of the password is kept: a random salt and the PBKDF2 key, in Base64.
+            Dim hash As New System.Security.Cryptography.Rfc2898DeriveBytes(txtpassword.Text, 16, 10000)
             cmdtst = New OleDbCommand("insert into admin_login(useremailid,userpass,logged) values(?,?," & True & ")", con)
             cmdtst.Parameters.AddWithValue("?", txtemailid.Text)
-            cmdtst.Parameters.AddWithValue("?", txtpassword.Text)
+            cmdtst.Parameters.AddWithValue("?", Convert.ToBase64String(hash.Salt) & ":" & Convert.ToBase64String(hash.GetBytes(32)))
             cmdtst.ExecuteNonQuery()
         Else
             cmdtst = New OleDbCommand("update admin_login set logged= True where useremailid=?", con)
             cmdtst.Parameters.AddWithValue("?", txtemailid.Text)
             cmdtst.ExecuteNonQuery()
         End If
-        dr.Close()
     End Sub
     Private Sub update_admin_logintable()
         Dim cmdtst As OleDbCommand = New OleDbCommand("update admin_login set logged= False where useremailid=?", con)

@@ -255,7 +255,7 @@ Public Class frmcatsubcatscore
 
         shGrade = functo_ret_grade(shqid)
 
-        cmdcorrectans = New OleDbCommand("SELECT Index FROM Answers where QId = " & shqid & " and CorrectAns = yes", con)
+        cmdcorrectans = New OleDbCommand("SELECT [Index] FROM Answers where QId = " & shqid & " and CorrectAns = yes", con)
         drcorrectans = cmdcorrectans.ExecuteReader
         drcorrectans.Read()
 
@@ -310,7 +310,7 @@ Public Class frmcatsubcatscore
 
         '*****count of selected answers = count of correct answers
         If inttmpcorrectanscount = IsCorrect Then
-            cmdmultcorrectans = New OleDbCommand("SELECT Index FROM Answers where QId = " & shqid & " and CorrectAns = yes", con)
+            cmdmultcorrectans = New OleDbCommand("SELECT [Index] FROM Answers where QId = " & shqid & " and CorrectAns = yes", con)
             drmultcorrectans = cmdmultcorrectans.ExecuteReader
 
             While drmultcorrectans.Read
@@ -320,6 +320,7 @@ Public Class frmcatsubcatscore
 
                 If drmultselectedans(0) = 0 Then
                     BlnIsCorrect = False
+                    drmultselectedans.Close()
                     Exit While
                 End If
                 drmultselectedans.Close()

@@ -71,9 +71,8 @@ Public Class frmcustomizeexam
             Exit Sub
         End If
 
-        ' The duplicate-name check runs only when adding. A rename in edit mode is not checked
-        ' against other exams.
-        If strtmptext = "a" Then
+        ' The duplicate-name check runs when adding, and in edit mode when the exam is renamed.
+        If strtmptext = "a" OrElse UCase(Me.txtexamname.Text) <> UCase(strexname) Then
             If check_examname_exists() = True Then
                 MsgBox("Exam Name already exist give different name")
                 Me.txtexamname.Focus()
@@ -100,8 +99,10 @@ Public Class frmcustomizeexam
         cmdcheck.Parameters.AddWithValue("@custexamname", UCase(strexname))
         Dim dtcheck As OleDb.OleDbDataReader = cmdcheck.ExecuteReader
         If dtcheck.HasRows Then
+            dtcheck.Close()
             Return True
         Else
+            dtcheck.Close()
             Return False
         End If
 
@@ -116,12 +117,16 @@ Public Class frmcustomizeexam
             cmdexam.Parameters.AddWithValue("@custexamname", strexname)
             cmdexam.ExecuteNonQuery()
             MsgBox("Saved")
+            ' From now on the form edits the exam it has just saved.
+            strtmptext = "e"
+            intexind = intexceind
         ElseIf strtmptext = "e" Then
             Dim cmdexam As New OleDb.OleDbCommand("update User_Cust_Exam set custexamname=? where custexamind=" & intexind, con)
             cmdexam.Parameters.AddWithValue("@custexamname", strexname)
             cmdexam.ExecuteNonQuery()
             MsgBox("Updated")
         End If
+        Me.strexname = strexname
     End Sub
     Private Function func_toret_examind()
         Dim intexamind As Integer = 0
@@ -199,13 +204,15 @@ Public Class frmcustomizeexam
         Dim cmdcheck As New OleDb.OleDbCommand("select * from Cust_Ques_Exam where Qid=" & intqid & " and custexamind=" & exind, con)
         Dim dtcheck As OleDb.OleDbDataReader = cmdcheck.ExecuteReader
         If dtcheck.HasRows Then
+            dtcheck.Close()
             Return True
         Else
+            dtcheck.Close()
             Return False
         End If
     End Function
     ''' <summary>
-    ''' "e" counts against the index passed to the constructor, while "a" looks the index up by the
+    ''' "e" counts against the index of the exam being edited, while "a" looks the index up by the
     ''' typed name. Any other mode falls off the end and returns 0.
     ''' </summary>
     Private Function fetch_totalques() As Integer

@@ -69,14 +69,14 @@ Public Class frmexamproperties
         Dim cmd As New OleDbCommand("select * from AdminConfig", con)
         Dim rdr As OleDbDataReader = cmd.ExecuteReader
         ' If AdminConfig has no rows, the labels keep their designer placeholder text. Only the
-        ' first row is read, and a DBNull value in any of these columns throws.
+        ' first row is read; a DBNull value in any of these columns shows as an empty label.
         If rdr.HasRows = True Then
             rdr.Read()
-            lblexamname.Text = rdr("ExamName")
-            lblexamnumber.Text = rdr("ExamNum")
-            lbltimelimit.Text = rdr("MaxTime")
-            lblpassscore.Text = rdr("PassPercentage")
-            lblexams.Text = rdr("Exams")
+            lblexamname.Text = rdr("ExamName") & ""
+            lblexamnumber.Text = rdr("ExamNum") & ""
+            lbltimelimit.Text = rdr("MaxTime") & ""
+            lblpassscore.Text = rdr("PassPercentage") & ""
+            lblexams.Text = rdr("Exams") & ""
         End If
         rdr.Close()
         cmd = New OleDbCommand("select count(*) from questions", con)

@@ -202,6 +202,7 @@ Public Class frminstructions
 
                 Else
                     mintExamMins = 59
+                    mintExamSec = 59
                 End If
             Else
                 mintExamSec = 59
@@ -791,7 +792,7 @@ Public Class frminstructions
 
                 End Try
             Else
-                blncheckcam = True
+                blncheckcam = False
             End If
 
         Else
@@ -828,7 +829,9 @@ Public Class frminstructions
 
     Private Sub Final_Video_NewFrame(ByVal sender As Object, ByVal eventArgs As AForge.Video.NewFrameEventArgs)
         Try
+            Dim oldbitmap As System.Drawing.Bitmap = videobitmap
             videobitmap = DirectCast(eventArgs.Frame.Clone(), System.Drawing.Bitmap)
+            If Not (oldbitmap Is Nothing) Then oldbitmap.Dispose()
         Catch ex As Exception
 
         End Try

@@ -21,7 +21,7 @@ Public Class frmmobileverification
 
     Private Sub butok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butok.Click
         ' The lookup runs on every click, before the input checks; 0 means no candidate row
-        ' matched the email.
+        ' matched the email. A number other than the stored one is not registered either.
         Dim mobnum As Long = functoret_mobilenum()
         If txtmobilenumber.Text = "" Then
             MsgBox("Please enter your mobile number")
@@ -32,7 +32,7 @@ Public Class frmmobileverification
             txtmobilenumber.Text = ""
             txtmobilenumber.Focus()
             Exit Sub
-        ElseIf mobnum = 0 Then
+        ElseIf mobnum = 0 OrElse mobnum <> CLng(txtmobilenumber.Text) Then
             MsgBox("Mobile number is not registered")
             Me.Close()
             Exit Sub
@@ -48,7 +48,7 @@ Public Class frmmobileverification
         stdmo = mobilenum.ExecuteReader
         If stdmo.HasRows Then
             stdmo.Read()
-            mobilenum1 = stdmo!candmobnum
+            mobilenum1 = IIf(IsDBNull(stdmo!candmobnum), 0, stdmo!candmobnum)
         End If
         stdmo.Close()
         Return mobilenum1

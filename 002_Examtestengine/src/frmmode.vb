@@ -96,8 +96,8 @@ Public Class frmmode
         update_exammodefalse()
         fetchexamname()
         panelselexam.Visible = False
-        ' This runs after fetch_admindet, so it overrides whichever mode that method checked.
-        rdolearnmode.Checked = True 'set default cond
+        ' Learn mode is the default where it is enabled; otherwise the mode fetch_admindet checked stays.
+        rdolearnmode.Checked = rdolearnmode.Enabled 'set default cond
         strtmpexmode = functoret_exammode()
     End Sub
 
@@ -595,6 +595,7 @@ Public Class frmmode
             gintExamTime = rdr.Item(2)
             gstrexamcode = rdr.Item(3)
         End If
+        rdr.Close()
         If rdolearnmode.Checked = True Then
             Dim frmshowsett As New frmsettings
             frmshowsett.Show()
@@ -732,6 +733,8 @@ Public Class frmmode
         Else
             If selectedexam = 0 Then
                 MsgBox("Please select any of the exam from Select Exam panel")
+                gblnExamMode = False
+                update_exammodefalse()
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End If
@@ -840,14 +843,14 @@ Public Class frmmode
 
         'insert into answer ids table
         Dim qusid As Integer
-        cmd = New OleDbCommand("SELECT QId FROM QuestIds order by Index ", con)
+        cmd = New OleDbCommand("SELECT QId FROM QuestIds order by [Index] ", con)
         rdr = cmd.ExecuteReader()
         Dim drqus As OleDbDataReader
         Dim n As Integer
         While rdr.Read()
             qusid = rdr.Item(0)
 
-            cmd = New OleDbCommand("SELECT Index FROM Answers where QId = " + CStr(qusid) + " order by Index", con)
+            cmd = New OleDbCommand("SELECT [Index] FROM Answers where QId = " + CStr(qusid) + " order by [Index]", con)
             drqus = cmd.ExecuteReader()
             While drqus.Read()   'for that qid get the correct answer id
                 n = n + 1
@@ -962,7 +965,7 @@ Public Class frmmode
         'set the radio buttons
         Dim cmd As OleDbCommand
         Dim rdr As OleDbDataReader
-        cmd = New OleDbCommand("select LearnMode,ExamMode,Exams FROM AdminConfig where Index = 1 ", con)
+        cmd = New OleDbCommand("select LearnMode,ExamMode,Exams FROM AdminConfig where [Index] = 1 ", con)
         rdr = cmd.ExecuteReader()
         rdr.Read()
         noofexams = rdr.Item(2)
@@ -1004,6 +1007,7 @@ Public Class frmmode
             gintExamTime = rdr.Item(2)
             gstrexamcode = rdr.Item(6)
         End If
+        rdr.Close()
         If rdolearnmode.Checked = True Then
             Dim frmshowsett As New frmsettings
             frmshowsett.Show()

@@ -51,19 +51,20 @@ Public Class frmscorereportviewer
             ' current text.
             proctochange_fontinrichtextbox()
             ' The panel is captured only after display_percentagescale has sized and placed the
-            ' bars.
-            save_image()
-            ' The caret goes to the end with an empty selection, so the pasted image is added and
-            ' nothing already there is replaced.
-            RichTextBox1.SelectionStart = Len(RichTextBox1.Text)
-            RichTextBox1.SelectionLength = 0
-            Dim img As Image
-            img = Image.FromFile(IO.Path.GetFullPath(App_path() & "\percscale.png"))
-            Clipboard.SetImage(img)
-            RichTextBox1.Paste()
-            ' Image.FromFile keeps the file locked until the image is disposed. Releasing it lets
-            ' save_image overwrite the png next time.
-            img.Dispose()
+            ' bars; the image is pasted only when it was saved.
+            If save_image() Then
+                ' The caret goes to the end with an empty selection, so the pasted image is added and
+                ' nothing already there is replaced.
+                RichTextBox1.SelectionStart = Len(RichTextBox1.Text)
+                RichTextBox1.SelectionLength = 0
+                Dim img As Image
+                img = Image.FromFile(IO.Path.GetFullPath(App_path() & "\percscale.png"))
+                Clipboard.SetImage(img)
+                RichTextBox1.Paste()
+                ' Image.FromFile keeps the file locked until the image is disposed. Releasing it lets
+                ' save_image overwrite the png next time.
+                img.Dispose()
+            End If
 
             display_category_score()
 
@@ -176,16 +177,18 @@ Public Class frmscorereportviewer
         RichTextBox1.SelectionFont = myFont
 
     End Sub
-    Private Sub save_image()
+    Private Function save_image() As Boolean
         Try
             Using bm As New Bitmap(Panel1.Width, Panel1.Height)
                 Panel1.DrawToBitmap(bm, New Rectangle(0, 0, bm.Width, bm.Height))
                 bm.Save(IO.Path.GetFullPath(App_path() & "\percscale.png"))
             End Using
-        Catch
-            MessageBox.Show("Error.....")
+            Return True
+        Catch ex As Exception
+            MessageBox.Show("The percentage scale could not be saved, so the report is shown without it: " & ex.Message)
+            Return False
         End Try
-    End Sub
+    End Function
     ''' <summary>
     ''' The bar is 3 px per percent. Example: 60% gives a width of 10+180-9=181, and a pass mark of
     ''' 50 places the marker at 6+150-1=155.

@@ -109,6 +109,7 @@ Public Class frmuserresultslogin
             MyData.Read()
             strpass = MyData(0)
         End If
+        MyData.Close()
         If strpass = Trim(txtpassword.Text) Then
             Return True
         Else
@@ -159,8 +160,8 @@ Public Class frmuserresultslogin
             Do While dr.Read()
                 cbousername.Items.Add(dr.Item(2))
             Loop
-            dr.Close()
         End If
+        dr.Close()
     End Sub
 
     Private Function check_defaultuserenabled() As Boolean

@@ -444,7 +444,7 @@ namespace Examtestengine
         {
             var dialog = new OpenFileDialog();
             string filepath = "";
-            dialog.Filter = "All Pictures|*.bmp;*.jpg;*.jpeg;*.gif;|Bitmaps (*.bmp;*.dib)|*.bmp;*.dib|GIF Images (*.gif)|*.gif|PNG Images (*.png)|*.png|JPEG Images (*.jpg;*.jpeg)|*.jpg;*.jpeg";
+            dialog.Filter = "All Pictures|*.bmp;*.jpg;*.jpeg;*.gif;*.png|Bitmaps (*.bmp;*.dib)|*.bmp;*.dib|GIF Images (*.gif)|*.gif|PNG Images (*.png)|*.png|JPEG Images (*.jpg;*.jpeg)|*.jpg;*.jpeg";
             dialog.DefaultExt = ".jpg";
             // The browse dialog opens in the program folder, where earlier copies of watermark
             // images sit.
@@ -461,7 +461,17 @@ namespace Examtestengine
                 // the image in the program folder. That is why the file is copied there straight
                 // away.
                 modcon.gstrwatermarkimagepath = strfilename;
-                copy_thefiles(filepath, strfilename);
+                try
+                {
+                    copy_thefiles(filepath, strfilename);
+                }
+                catch (Exception ex) when (ex is IOException || ex is UnauthorizedAccessException)
+                {
+                    // Without its copy in the program folder the image can't be used: no name is kept.
+                    modcon.gstrwatermarkimagepath = "";
+                    txtwimage.Text = "";
+                    _ = Interaction.MsgBox("The image could not be copied to the program folder: " + ex.Message, MsgBoxStyle.Exclamation, "Select image");
+                }
             }
             else
             {
@@ -474,11 +484,11 @@ namespace Examtestengine
             // Builds the destination as the program folder plus the bare file name. For example,
             // choosing "D:\pics\logo.jpg" gives App_path() + "\logo.jpg".
             string strpass = Conversions.ToString(Operators.ConcatenateObject(Operators.ConcatenateObject(modcon.App_path(), @"\"), strfilename1));
-            // The copy runs only when no file of that name is in the program folder yet. An
-            // existing file with the same name is kept and used instead of the newly chosen one.
-            // File.Copy can still throw if the source cannot be read.
-            if (!File.Exists(Conversions.ToString(Operators.ConcatenateObject(Operators.ConcatenateObject(modcon.App_path(), @"\"), strfilename1))))
-                File.Copy(strfilename, strpass);
+            // A file of that name already in the program folder is replaced by the newly chosen
+            // one, unless it is the chosen file itself. File.Copy throws if the source cannot be
+            // read or the folder cannot be written.
+            if (!string.Equals(Path.GetFullPath(strfilename), Path.GetFullPath(strpass), StringComparison.OrdinalIgnoreCase))
+                File.Copy(strfilename, strpass, true);
         }
 
         private void rdowimage_Click(object sender, EventArgs e)
