@@ -2,7 +2,7 @@
 ' It keeps only the members the programs call and hands the work on to Mono.Data.Sqlite:
 ' an .mdb file here is an SQLite database. The Jet password in the connection string is ignored,
 ' "?" parameters are bound by position whatever their names, and the Jet dialect that SQLite
-' lacks (delete * from, a bare Index column, yes/no) is translated outside quoted literals.
+' lacks (delete * from, yes/no) is translated outside quoted literals.
 Imports Mono.Data.Sqlite
 Imports System.Text.RegularExpressions
 
@@ -35,7 +35,6 @@ Namespace Global.System.Data.OleDb
             Dim parts() As String = sql.Split("'"c)
             For i As Integer = 0 To parts.Length - 1 Step 2
                 Dim part As String = Regex.Replace(parts(i), "\bdelete\s+\*\s+from\b", "delete from", RegexOptions.IgnoreCase)
-                part = Regex.Replace(part, "(?<![\[\w])Index(?![\]\w])", "[Index]", RegexOptions.IgnoreCase)
                 part = Regex.Replace(part, "\byes\b", "1", RegexOptions.IgnoreCase)
                 parts(i) = Regex.Replace(part, "\bno\b", "0", RegexOptions.IgnoreCase)
             Next
