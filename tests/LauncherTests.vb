@@ -114,8 +114,7 @@ Public Class LauncherTests
         Directory.Delete(Path.Combine(folder, "Reports"))
         Using dialogs As New Dialogs("Open:" & auth, "OK", "OK")
             Find(Of Button)(shown, "cmdImportTest").PerformClick()
-            Assert.Equal("Test module added successfully.", dialogs.Messages.Last())
-            Assert.Equal(3, dialogs.Messages.Count)
+            Assert.Equal({"Exam already exists. Do you want to replace the exam? All previous results will be lost.", "Test module added successfully."}, dialogs.Messages.Where(Function(m) Not m.StartsWith("Select")))
         End Using
         Assert.False(File.Exists(Path.Combine(folder, "kept.txt")))
         Assert.True(Directory.Exists(Path.Combine(folder, "Reports")))

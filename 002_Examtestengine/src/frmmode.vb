@@ -618,7 +618,6 @@ Public Class frmmode
                 proctosetexamcond()
             Else
                 MsgBox("Please select a option", MsgBoxStyle.Information, "Option")
-                rdr.Close()
                 Exit Sub
             End If
         End If
