@@ -1,5 +1,5 @@
 ''' <summary>
-''' Test module library screen. Only ToolStripMenuItem5_Click opens it, and no control raises that handler.
+''' Test module library screen. Only BrowseTestModulesToolStripMenuItem_Click opens it, and no control raises that handler.
 ''' </summary>
 ''' <remarks></remarks>
 Public Class BrowseTestModules

@@ -48,26 +48,26 @@ Partial Class frmTestModule
         Me.AddTestModuleUrlToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.RemoveTestModuleToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.OptionsToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ExamToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ExamConfigurationToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.PropertiesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.StaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ViewPreviousResultsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SyncResultsWithServerToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem7 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.OptionsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AddCustomLogoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ResetToDefaultLogoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.LoginAsAuthorToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.LoginAsAuthorToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HelpToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.FlowChartToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.DisclaimerToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ViewHelpToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.VersionHistoryToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.CheckForUpdatesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AboutToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.AddCustomLogoToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ResetToToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ResetToDefaultLogoToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.TableLayoutPanel1.SuspendLayout()
         Me.Panel3.SuspendLayout()
         Me.TableLayoutPanel2.SuspendLayout()
@@ -318,7 +318,7 @@ Partial Class frmTestModule
         '
         Me.MenuStrip1.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.MenuStrip1.Font = New System.Drawing.Font("Book Antiqua", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem, Me.ToolStripMenuItem3, Me.ToolStripMenuItem7, Me.HelpToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem, Me.ExamToolStripMenuItem, Me.OptionsToolStripMenuItem, Me.HelpToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(984, 25)
@@ -369,19 +369,19 @@ Partial Class frmTestModule
         Me.ExitToolStripMenuItem.Text = "Exit Application"
         Me.ExitToolStripMenuItem.ToolTipText = "Click to exit the application"
         '
-        'ToolStripMenuItem3
+        'ExamToolStripMenuItem
         '
-        Me.ToolStripMenuItem3.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OptionsToolStripMenuItem1, Me.PropertiesToolStripMenuItem, Me.StaToolStripMenuItem, Me.SyncResultsWithServerToolStripMenuItem})
-        Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
-        Me.ToolStripMenuItem3.Size = New System.Drawing.Size(53, 21)
-        Me.ToolStripMenuItem3.Text = "Exam"
+        Me.ExamToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExamConfigurationToolStripMenuItem, Me.PropertiesToolStripMenuItem, Me.ViewPreviousResultsToolStripMenuItem, Me.SyncResultsWithServerToolStripMenuItem})
+        Me.ExamToolStripMenuItem.Name = "ExamToolStripMenuItem"
+        Me.ExamToolStripMenuItem.Size = New System.Drawing.Size(53, 21)
+        Me.ExamToolStripMenuItem.Text = "Exam"
         '
-        'OptionsToolStripMenuItem1
+        'ExamConfigurationToolStripMenuItem
         '
-        Me.OptionsToolStripMenuItem1.Name = "OptionsToolStripMenuItem1"
-        Me.OptionsToolStripMenuItem1.Size = New System.Drawing.Size(219, 22)
-        Me.OptionsToolStripMenuItem1.Text = "Exam Configuration"
-        Me.OptionsToolStripMenuItem1.ToolTipText = "Set exam configuration options (number of questions per exam, exam time, pass per" & _
+        Me.ExamConfigurationToolStripMenuItem.Name = "ExamConfigurationToolStripMenuItem"
+        Me.ExamConfigurationToolStripMenuItem.Size = New System.Drawing.Size(219, 22)
+        Me.ExamConfigurationToolStripMenuItem.Text = "Exam Configuration"
+        Me.ExamConfigurationToolStripMenuItem.ToolTipText = "Set exam configuration options (number of questions per exam, exam time, pass per" & _
     "centage etc), " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "allowed exam modes (learn, exam), permitted buttons (review, pause" & _
     " timer, bookmarking etc)"
         '
@@ -393,12 +393,12 @@ Partial Class frmTestModule
         Me.PropertiesToolStripMenuItem.ToolTipText = "View selected exam details like number of questions, categories, pass percentage " & _
     "etc."
         '
-        'StaToolStripMenuItem
+        'ViewPreviousResultsToolStripMenuItem
         '
-        Me.StaToolStripMenuItem.Name = "StaToolStripMenuItem"
-        Me.StaToolStripMenuItem.Size = New System.Drawing.Size(219, 22)
-        Me.StaToolStripMenuItem.Text = "View Previous Results"
-        Me.StaToolStripMenuItem.ToolTipText = "View saved results for selected exam."
+        Me.ViewPreviousResultsToolStripMenuItem.Name = "ViewPreviousResultsToolStripMenuItem"
+        Me.ViewPreviousResultsToolStripMenuItem.Size = New System.Drawing.Size(219, 22)
+        Me.ViewPreviousResultsToolStripMenuItem.Text = "View Previous Results"
+        Me.ViewPreviousResultsToolStripMenuItem.ToolTipText = "View saved results for selected exam."
         '
         'SyncResultsWithServerToolStripMenuItem
         '
@@ -407,12 +407,12 @@ Partial Class frmTestModule
         Me.SyncResultsWithServerToolStripMenuItem.Text = "Sync Results with Server"
         Me.SyncResultsWithServerToolStripMenuItem.ToolTipText = "Sync the results saved locally with server."
         '
-        'ToolStripMenuItem7
+        'OptionsToolStripMenuItem
         '
-        Me.ToolStripMenuItem7.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AddCustomLogoToolStripMenuItem, Me.ResetToDefaultLogoToolStripMenuItem, Me.LoginAsAuthorToolStripMenuItem1})
-        Me.ToolStripMenuItem7.Name = "ToolStripMenuItem7"
-        Me.ToolStripMenuItem7.Size = New System.Drawing.Size(67, 21)
-        Me.ToolStripMenuItem7.Text = "Options"
+        Me.OptionsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AddCustomLogoToolStripMenuItem, Me.ResetToDefaultLogoToolStripMenuItem, Me.LoginAsAuthorToolStripMenuItem})
+        Me.OptionsToolStripMenuItem.Name = "OptionsToolStripMenuItem"
+        Me.OptionsToolStripMenuItem.Size = New System.Drawing.Size(67, 21)
+        Me.OptionsToolStripMenuItem.Text = "Options"
         '
         'AddCustomLogoToolStripMenuItem
         '
@@ -428,16 +428,16 @@ Partial Class frmTestModule
         Me.ResetToDefaultLogoToolStripMenuItem.Text = "Reset to Default Logo"
         Me.ResetToDefaultLogoToolStripMenuItem.ToolTipText = "Reset header image to LannoZo default logo."
         '
-        'LoginAsAuthorToolStripMenuItem1
+        'LoginAsAuthorToolStripMenuItem
         '
-        Me.LoginAsAuthorToolStripMenuItem1.Name = "LoginAsAuthorToolStripMenuItem1"
-        Me.LoginAsAuthorToolStripMenuItem1.Size = New System.Drawing.Size(199, 22)
-        Me.LoginAsAuthorToolStripMenuItem1.Text = "Login As Author"
-        Me.LoginAsAuthorToolStripMenuItem1.ToolTipText = "Login as an Author/Admin to use the Author module."
+        Me.LoginAsAuthorToolStripMenuItem.Name = "LoginAsAuthorToolStripMenuItem"
+        Me.LoginAsAuthorToolStripMenuItem.Size = New System.Drawing.Size(199, 22)
+        Me.LoginAsAuthorToolStripMenuItem.Text = "Login As Author"
+        Me.LoginAsAuthorToolStripMenuItem.ToolTipText = "Login as an Author/Admin to use the Author module."
         '
         'HelpToolStripMenuItem
         '
-        Me.HelpToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FlowChartToolStripMenuItem, Me.ToolStripMenuItem1, Me.ViewHelpToolStripMenuItem, Me.ToolStripMenuItem2, Me.CheckForUpdatesToolStripMenuItem, Me.AboutToolStripMenuItem})
+        Me.HelpToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FlowChartToolStripMenuItem, Me.DisclaimerToolStripMenuItem, Me.ViewHelpToolStripMenuItem, Me.VersionHistoryToolStripMenuItem, Me.CheckForUpdatesToolStripMenuItem, Me.AboutToolStripMenuItem})
         Me.HelpToolStripMenuItem.Name = "HelpToolStripMenuItem"
         Me.HelpToolStripMenuItem.Size = New System.Drawing.Size(49, 21)
         Me.HelpToolStripMenuItem.Text = "Help"
@@ -448,11 +448,11 @@ Partial Class frmTestModule
         Me.FlowChartToolStripMenuItem.Size = New System.Drawing.Size(186, 22)
         Me.FlowChartToolStripMenuItem.Text = "Quick Start"
         '
-        'ToolStripMenuItem1
+        'DisclaimerToolStripMenuItem
         '
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(186, 22)
-        Me.ToolStripMenuItem1.Text = "Disclaimer"
+        Me.DisclaimerToolStripMenuItem.Name = "DisclaimerToolStripMenuItem"
+        Me.DisclaimerToolStripMenuItem.Size = New System.Drawing.Size(186, 22)
+        Me.DisclaimerToolStripMenuItem.Text = "Disclaimer"
         '
         'ViewHelpToolStripMenuItem
         '
@@ -460,11 +460,11 @@ Partial Class frmTestModule
         Me.ViewHelpToolStripMenuItem.Size = New System.Drawing.Size(186, 22)
         Me.ViewHelpToolStripMenuItem.Text = "View Help"
         '
-        'ToolStripMenuItem2
+        'VersionHistoryToolStripMenuItem
         '
-        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
-        Me.ToolStripMenuItem2.Size = New System.Drawing.Size(186, 22)
-        Me.ToolStripMenuItem2.Text = "Version History"
+        Me.VersionHistoryToolStripMenuItem.Name = "VersionHistoryToolStripMenuItem"
+        Me.VersionHistoryToolStripMenuItem.Size = New System.Drawing.Size(186, 22)
+        Me.VersionHistoryToolStripMenuItem.Text = "Version History"
         '
         'CheckForUpdatesToolStripMenuItem
         '
@@ -480,7 +480,7 @@ Partial Class frmTestModule
         '
         'ContextMenuStrip1
         '
-        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AddCustomLogoToolStripMenuItem1, Me.ResetToToolStripMenuItem})
+        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AddCustomLogoToolStripMenuItem1, Me.ResetToDefaultLogoToolStripMenuItem1})
         Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
         Me.ContextMenuStrip1.Size = New System.Drawing.Size(199, 48)
         '
@@ -491,12 +491,12 @@ Partial Class frmTestModule
         Me.AddCustomLogoToolStripMenuItem1.Size = New System.Drawing.Size(198, 22)
         Me.AddCustomLogoToolStripMenuItem1.Text = "Add Custom Logo"
         '
-        'ResetToToolStripMenuItem
+        'ResetToDefaultLogoToolStripMenuItem1
         '
-        Me.ResetToToolStripMenuItem.Font = New System.Drawing.Font("Book Antiqua", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ResetToToolStripMenuItem.Name = "ResetToToolStripMenuItem"
-        Me.ResetToToolStripMenuItem.Size = New System.Drawing.Size(198, 22)
-        Me.ResetToToolStripMenuItem.Text = "Reset to Default Logo"
+        Me.ResetToDefaultLogoToolStripMenuItem1.Font = New System.Drawing.Font("Book Antiqua", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ResetToDefaultLogoToolStripMenuItem1.Name = "ResetToDefaultLogoToolStripMenuItem1"
+        Me.ResetToDefaultLogoToolStripMenuItem1.Size = New System.Drawing.Size(198, 22)
+        Me.ResetToDefaultLogoToolStripMenuItem1.Text = "Reset to Default Logo"
         '
         'frmTestModule
         '
@@ -548,17 +548,17 @@ Partial Class frmTestModule
     Friend WithEvents ViewHelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CheckForUpdatesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents OptionsToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DisclaimerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VersionHistoryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExamToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExamConfigurationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PropertiesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents StaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewPreviousResultsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents cmdImportTestUrl As System.Windows.Forms.Button
-    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OptionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AddCustomLogoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ResetToDefaultLogoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents LoginAsAuthorToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LoginAsAuthorToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents LinkLabel1 As System.Windows.Forms.LinkLabel
     Friend WithEvents TestModuleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AddTestModuleLocalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -567,7 +567,7 @@ Partial Class frmTestModule
     Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents AddCustomLogoToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ResetToToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ResetToDefaultLogoToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SyncResultsWithServerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel

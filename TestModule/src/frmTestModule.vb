@@ -485,11 +485,11 @@ Public Class frmTestModule
 
         If (ReadStat) Then
 
-            OptionsToolStripMenuItem1.Enabled = True
-            OptionsToolStripMenuItem1.ToolTipText = "View Exam Configuration."
+            ExamConfigurationToolStripMenuItem.Enabled = True
+            ExamConfigurationToolStripMenuItem.ToolTipText = "View Exam Configuration."
         Else
-            OptionsToolStripMenuItem1.Enabled = False
-            OptionsToolStripMenuItem1.ToolTipText = "Viewing Exam Configuration by candidates is disabled by exam author."
+            ExamConfigurationToolStripMenuItem.Enabled = False
+            ExamConfigurationToolStripMenuItem.ToolTipText = "Viewing Exam Configuration by candidates is disabled by exam author."
         End If
 
     End Sub
@@ -1564,12 +1564,12 @@ Public Class frmTestModule
         End If
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
+    Private Sub DisclaimerToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DisclaimerToolStripMenuItem.Click
         Dim eula As New EULA
         eula.ShowDialog()
     End Sub
 
-    Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
+    Private Sub VersionHistoryToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VersionHistoryToolStripMenuItem.Click
         If CheckForInternetConnection() Then
             Dim helppath As String = "https://www.lannozos.example/products/cbt-exam-engine-with-author-help/exam-engine-product-checklist.htm"
             System.Diagnostics.Process.Start(helppath)
@@ -1578,7 +1578,7 @@ Public Class frmTestModule
         End If
     End Sub
 
-    Private Sub OptionsToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles OptionsToolStripMenuItem1.Click
+    Private Sub ExamConfigurationToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExamConfigurationToolStripMenuItem.Click
         Dim idx As Integer = radioSelectExam + 1
         Dim Path As String = ""
         Dim cnpath As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + ProgramData_Path() + "\ExamDetails.mdb;Persist Security Info=True;Jet OLEDB:Database Password=ExamPassword")
@@ -1708,7 +1708,7 @@ Public Class frmTestModule
         File.Delete(My.Application.Info.DirectoryPath & "\custombanner.png")
     End Sub
 
-    Private Sub StaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StaToolStripMenuItem.Click
+    Private Sub ViewPreviousResultsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ViewPreviousResultsToolStripMenuItem.Click
         Dim idx As Integer = radioSelectExam + 1
         Dim Path As String = ""
         Dim cnpath As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + ProgramData_Path() + "\ExamDetails.mdb;Persist Security Info=True;Jet OLEDB:Database Password=ExamPassword")
@@ -1756,7 +1756,7 @@ Public Class frmTestModule
 
     End Sub
 
-    Private Sub ToolStripMenuItem5_Click(sender As Object, e As EventArgs)
+    Private Sub BrowseTestModulesToolStripMenuItem_Click(sender As Object, e As EventArgs)
         Browse = True
         If System.Net.NetworkInformation.NetworkInterface.GetIsNetworkAvailable Then
             frmDownloadTest.usrresp = False
@@ -1845,11 +1845,11 @@ Public Class frmTestModule
         File.Delete(My.Application.Info.DirectoryPath & "\custombanner.png")
     End Sub
 
-    Private Sub LoginAsAuthorToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles LoginAsAuthorToolStripMenuItem1.Click
+    Private Sub LoginAsAuthorToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LoginAsAuthorToolStripMenuItem.Click
         CallAuthModule()
     End Sub
 
-    Private Sub ToolStripMenuItem3_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem3.Click
+    Private Sub ExamToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExamToolStripMenuItem.Click
 
     End Sub
 
@@ -1979,7 +1979,7 @@ Public Class frmTestModule
         End If
     End Sub
 
-    Private Sub ResetToToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ResetToToolStripMenuItem.Click
+    Private Sub ResetToDefaultLogoToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ResetToDefaultLogoToolStripMenuItem1.Click
         PictureBox1.ImageLocation = IO.Path.GetFullPath(My.Application.Info.DirectoryPath + "\banner.png")
         PictureBox1.SizeMode = PictureBoxSizeMode.Normal
 
