@@ -42,7 +42,7 @@ Public Class frmTestModule
     Public Shared addName As String = ""
     Public Shared addNameLesson As String = ""
 
-    Private Function ProgramData_Path()
+    Private Function ProgramData_Path() As String
         Return Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) + "\ExamEngine"
     End Function
 
@@ -92,7 +92,6 @@ Public Class frmTestModule
 
         Dim directory As DirectoryInfo
         directory = New DirectoryInfo(ProgramData_Path)
-        Dim files() As FileInfo = directory.GetFiles("*.exe")
         Dim dirs() As DirectoryInfo = directory.GetDirectories("*.*")
 
         Dim Examid As Integer = 0
@@ -109,8 +108,6 @@ Public Class frmTestModule
 
                 Examid += 1
                 Try
-                    Dim teststruct As DirectoryInfo
-                    teststruct = New DirectoryInfo(dirinfo.FullName)
                     sw.WriteLine("Path# " & dirinfo.FullName)
                     Dim temp() As String = dirinfo.Name.Split("_")
                     sw.WriteLine("Name# " & temp(0))
@@ -143,7 +140,6 @@ Public Class frmTestModule
 
         Dim directory As DirectoryInfo
         directory = New DirectoryInfo(ProgramData_Path)
-        Dim files() As FileInfo = directory.GetFiles("*.exe")
         Dim dirs() As DirectoryInfo = directory.GetDirectories("*.*")
 
         Dim Examid As Integer = 0
@@ -160,8 +156,6 @@ Public Class frmTestModule
 
                 Examid += 1
                 Try
-                    Dim teststruct As DirectoryInfo
-                    teststruct = New DirectoryInfo(dirinfo.FullName)
                     sw.WriteLine("Path# " & dirinfo.FullName)
                     Dim temp() As String = dirinfo.Name.Split("_")
                     sw.WriteLine("Name# " & temp(0))
@@ -203,16 +197,16 @@ Public Class frmTestModule
     ''' <remarks></remarks>
     Private Sub ReadExamListTextFile()
         Dim strline As String
-        Dim TestName As String
+        Dim lineKey As String
 
         Dim Examid As Integer = 0
-        Dim ControlFoundA As Integer = 0
+        Dim fieldsFound As Integer = 0
 
 
-        Dim field1 As String = ""
-        Dim field2 As String = ""
-        Dim field3 As String = ""
-        Dim field4 As String = ""
+        Dim examName As String = ""
+        Dim examPath As String = ""
+        Dim examAuthor As String = ""
+        Dim examDate As String = ""
 
         Dim fs As FileStream = New FileStream(ProgramData_Path() + "\DataFile.txt", FileMode.Open, FileAccess.Read)
         Dim sr As StreamReader = New StreamReader(fs)
@@ -222,37 +216,37 @@ Public Class frmTestModule
         While sr.Peek <> -1
             strline = sr.ReadLine
 
-            TestName = ProcessLine(strline)
-            If InStr(TestName, "Name") <> 0 Then
+            lineKey = ProcessLine(strline)
+            If InStr(lineKey, "Name") <> 0 Then
                 Dim arr_line() As String
                 arr_line = strline.Split("#")
-                field1 = arr_line(1)
-                ControlFoundA = ControlFoundA + 1
+                examName = arr_line(1)
+                fieldsFound = fieldsFound + 1
             End If
-            If InStr(TestName, "Path") <> 0 Then
+            If InStr(lineKey, "Path") <> 0 Then
                 Dim arr_line() As String
                 arr_line = strline.Split("#")
-                field2 = arr_line(1)
-                ControlFoundA = ControlFoundA + 1
+                examPath = arr_line(1)
+                fieldsFound = fieldsFound + 1
             End If
-            If InStr(TestName, "Author") <> 0 Then
+            If InStr(lineKey, "Author") <> 0 Then
                 Dim arr_line() As String
                 arr_line = strline.Split("#")
-                field3 = arr_line(1)
-                ControlFoundA = ControlFoundA + 1
+                examAuthor = arr_line(1)
+                fieldsFound = fieldsFound + 1
             End If
 
 
-            If InStr(TestName, "Date") <> 0 Then
+            If InStr(lineKey, "Date") <> 0 Then
                 Dim arr_line() As String
                 arr_line = strline.Split("#")
-                field4 = arr_line(1)
-                ControlFoundA = ControlFoundA + 1
+                examDate = arr_line(1)
+                fieldsFound = fieldsFound + 1
             End If
-            If ControlFoundA = 4 Then 'Insert all field values in Database here.
+            If fieldsFound = 4 Then 'Insert all field values in Database here.
                 Examid = Examid + 1
-                InsertRecordInDB(Examid, field1, field2, field3, field4)
-                ControlFoundA = 0
+                InsertRecordInDB(Examid, examName, examPath, examAuthor, examDate)
+                fieldsFound = 0
             End If
         End While
 
@@ -316,7 +310,7 @@ Public Class frmTestModule
             ExamPath = dr(3)
             ExamDate = dr(4)
             ExamAuthor = dr(5)
-            CreateRadioButton(ExamId, CInt(rownum))
+            CreateRadioButton(ExamId, rownum)
             CreateLabel(ExamNoName, rownum, 1)
             CreateLabel(ExamAuthor, rownum, 2)
             CreateLabel(ExamDate, rownum, 3)
@@ -648,7 +642,7 @@ Public Class frmTestModule
     ''' <remarks></remarks>
 
     Private Function Button_Start_Lesson_Click(ByVal sender As Object, ByVal e As EventArgs)
-        Dim colnum As String = ""
+        Dim srNo As String = ""
         Dim rownum As String = ""
         Dim lblName As String = ""
         Dim startFileLoc As String
@@ -659,8 +653,8 @@ Public Class frmTestModule
         rownum = arr_line(1)
         rdoLesson(rownum).Checked = True
 
-        colnum = CDbl(rownum) + 1
-        radioSelectLesson = colnum
+        srNo = CDbl(rownum) + 1
+        radioSelectLesson = srNo
 
         Dim ctrl As Control
         For Each ctrl In dynamicTableLesson.Controls
@@ -679,7 +673,7 @@ Public Class frmTestModule
         Dim querry As String
         Dim cmd As OleDbCommand
         cn.Open()
-        querry = "Select NotesPath,NotesTitle From NotesInfo where SrNo =" & colnum
+        querry = "Select NotesPath,NotesTitle From NotesInfo where SrNo =" & srNo
         cmd = New OleDbCommand(querry, cn)
 
         Dim dr As OleDbDataReader = cmd.ExecuteReader()
@@ -710,7 +704,7 @@ Public Class frmTestModule
         Return True
     End Function
     Private Function Button_Install_Click(ByVal sender As Object, ByVal e As EventArgs)
-        Dim colnum As String = ""
+        Dim srNo As String = ""
         Dim rownum As String = ""
         Dim lblName As String = ""
         Dim startFileLoc As String
@@ -721,8 +715,8 @@ Public Class frmTestModule
         rownum = arr_line(1)
         rdoExam(rownum).Checked = True
 
-        colnum = CDbl(rownum) + 1
-        radioSelectExam = colnum
+        srNo = CDbl(rownum) + 1
+        radioSelectExam = srNo
 
         Dim ctrl As Control
         For Each ctrl In dynamicTable.Controls
@@ -741,7 +735,7 @@ Public Class frmTestModule
         Dim querry As String
         Dim cmd As OleDbCommand
         cn.Open()
-        querry = "Select ExamPath,ExamTitle From ExamInfo where SrNo =" & colnum
+        querry = "Select ExamPath,ExamTitle From ExamInfo where SrNo =" & srNo
         cmd = New OleDbCommand(querry, cn)
 
         Dim dr As OleDbDataReader = cmd.ExecuteReader()
@@ -803,8 +797,8 @@ Public Class frmTestModule
 
             myprocess.StartInfo.FileName = ProcessPath
 
-            Dim path As String = """" + FolderName + """ " + res
-            myprocess.StartInfo.Arguments = path
+            Dim arguments As String = """" + FolderName + """ " + res
+            myprocess.StartInfo.Arguments = arguments
 
             myprocess.StartInfo.UseShellExecute = True
             myprocess.Start()
@@ -857,7 +851,7 @@ Public Class frmTestModule
     End Sub
     Private Function Button_Remove_Click(ByVal sender As Object, ByVal e As EventArgs)
         addName = ""
-        Dim colnum As String = ""
+        Dim srNo As String = ""
         Dim rownum As String = ""
         Dim lblName As String = ""
 
@@ -867,8 +861,8 @@ Public Class frmTestModule
         rownum = arr_line(1)
         rdoExam(rownum).Checked = True
 
-        colnum = CDbl(rownum) + 1
-        radioSelectExam = colnum
+        srNo = CDbl(rownum) + 1
+        radioSelectExam = srNo
 
         Dim ctrl As Control
         For Each ctrl In dynamicTable.Controls
@@ -888,7 +882,7 @@ Public Class frmTestModule
         Dim querry As String
         Dim cmd As OleDbCommand
         cn.Open()
-        querry = "Select ExamPath,ExamTitle From ExamInfo where SrNo =" & colnum
+        querry = "Select ExamPath,ExamTitle From ExamInfo where SrNo =" & srNo
         cmd = New OleDbCommand(querry, cn)
 
         Dim dr As OleDbDataReader = cmd.ExecuteReader()
@@ -953,16 +947,16 @@ Public Class frmTestModule
     End Sub
     Private Sub ReadNotesListTextFile()
         Dim strline As String
-        Dim TestName As String
+        Dim lineKey As String
 
         Dim Examid As Integer = 0
-        Dim ControlFoundA As Integer = 0
+        Dim fieldsFound As Integer = 0
 
 
-        Dim field1 As String = ""
-        Dim field2 As String = ""
-        Dim field3 As String = ""
-        Dim field4 As String = ""
+        Dim lessonName As String = ""
+        Dim lessonPath As String = ""
+        Dim lessonAuthor As String = ""
+        Dim lessonDate As String = ""
 
         Dim fs As FileStream = New FileStream(ProgramData_Path() + "\DataFileNotes.txt", FileMode.Open, FileAccess.Read)
         Dim sr As StreamReader = New StreamReader(fs)
@@ -972,37 +966,37 @@ Public Class frmTestModule
         While sr.Peek <> -1
             strline = sr.ReadLine
 
-            TestName = ProcessLine(strline)
-            If InStr(TestName, "Name") <> 0 Then
+            lineKey = ProcessLine(strline)
+            If InStr(lineKey, "Name") <> 0 Then
                 Dim arr_line() As String
                 arr_line = strline.Split("#")
-                field1 = arr_line(1)
-                ControlFoundA = ControlFoundA + 1
+                lessonName = arr_line(1)
+                fieldsFound = fieldsFound + 1
             End If
-            If InStr(TestName, "Path") <> 0 Then
+            If InStr(lineKey, "Path") <> 0 Then
                 Dim arr_line() As String
                 arr_line = strline.Split("#")
-                field2 = arr_line(1)
-                ControlFoundA = ControlFoundA + 1
+                lessonPath = arr_line(1)
+                fieldsFound = fieldsFound + 1
             End If
-            If InStr(TestName, "Author") <> 0 Then
+            If InStr(lineKey, "Author") <> 0 Then
                 Dim arr_line() As String
                 arr_line = strline.Split("#")
-                field3 = arr_line(1)
-                ControlFoundA = ControlFoundA + 1
+                lessonAuthor = arr_line(1)
+                fieldsFound = fieldsFound + 1
             End If
 
 
-            If InStr(TestName, "Date") <> 0 Then
+            If InStr(lineKey, "Date") <> 0 Then
                 Dim arr_line() As String
                 arr_line = strline.Split("#")
-                field4 = arr_line(1)
-                ControlFoundA = ControlFoundA + 1
+                lessonDate = arr_line(1)
+                fieldsFound = fieldsFound + 1
             End If
-            If ControlFoundA = 4 Then 'Insert all field values in Database here.
+            If fieldsFound = 4 Then 'Insert all field values in Database here.
                 Examid = Examid + 1
-                InsertRecordInDBForLesson(Examid, field1, field2, field3, field4)
-                ControlFoundA = 0
+                InsertRecordInDBForLesson(Examid, lessonName, lessonPath, lessonAuthor, lessonDate)
+                fieldsFound = 0
             End If
         End While
 
@@ -1096,43 +1090,43 @@ Public Class frmTestModule
     ''' <remarks></remarks>
     Private Sub AdjustTablepanel2()
         Panel2.Controls.RemoveByKey("TableControls1")
-        Dim tblconrols As New TableLayoutPanel
-        tblconrols.Location = New Point(30, 150)
-        tblconrols.Name = "TableControls1"
-        tblconrols.ColumnCount = 6
-        tblconrols.RowCount = 1
-        tblconrols.Dock = DockStyle.Fill
-        tblconrols.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 6))
-        tblconrols.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 65))
-        tblconrols.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 35))
-        tblconrols.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 28))
-        tblconrols.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 28))
-        tblconrols.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 28))
+        Dim headerTable As New TableLayoutPanel
+        headerTable.Location = New Point(30, 150)
+        headerTable.Name = "TableControls1"
+        headerTable.ColumnCount = 6
+        headerTable.RowCount = 1
+        headerTable.Dock = DockStyle.Fill
+        headerTable.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 6))
+        headerTable.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 65))
+        headerTable.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 35))
+        headerTable.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 28))
+        headerTable.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 28))
+        headerTable.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 28))
 
-        tblconrols.RowStyles.Add(New RowStyle(SizeType.Absolute, 40))
+        headerTable.RowStyles.Add(New RowStyle(SizeType.Absolute, 40))
 
         Dim lblExamName As New Label()
         lblExamName.Text = "Exam Name"
         lblExamName.AutoSize = True
         lblExamName.Anchor = AnchorStyles.Left
         lblExamName.Font = New Font("Book Antiqua", 11.25, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        tblconrols.Controls.Add(lblExamName, 1, 0)
+        headerTable.Controls.Add(lblExamName, 1, 0)
 
         Dim lblExamAuth As New Label()
         lblExamAuth.Text = "Exam Author"
         lblExamAuth.AutoSize = True
         lblExamAuth.Anchor = AnchorStyles.Left
         lblExamAuth.Font = New Font("Book Antiqua", 11.25, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        tblconrols.Controls.Add(lblExamAuth, 2, 0)
+        headerTable.Controls.Add(lblExamAuth, 2, 0)
 
         Dim lblExamDate As New Label()
         lblExamDate.Text = "Date Created"
         lblExamDate.AutoSize = True
         lblExamDate.Anchor = AnchorStyles.Left
         lblExamDate.Font = New Font("Book Antiqua", 11.25, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        tblconrols.Controls.Add(lblExamDate, 3, 0)
+        headerTable.Controls.Add(lblExamDate, 3, 0)
 
-        Panel2.Controls.Add(tblconrols)
+        Panel2.Controls.Add(headerTable)
 
     End Sub
     ''' <summary>
@@ -1156,14 +1150,8 @@ Public Class frmTestModule
         dynamicTable.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 28))
         dynamicTable.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 28))
         dynamicTable.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 28))
-        Dim defheight As Double
         Dim counter As Integer = 0
 
-        If (CDbl(ExNum) = 0) Then
-            defheight = 1
-        Else
-            defheight = 100 / CDbl(ExNum)
-        End If
         For counter = 0 To CInt(ExNum)
             dynamicTable.RowStyles.Add(New RowStyle(SizeType.Absolute, 40))
 
@@ -1183,8 +1171,8 @@ Public Class frmTestModule
         If fullver Then
             Application.Exit()
         Else
-            Dim si As New Reg
-            si.Show()
+            Dim regForm As New Reg
+            regForm.Show()
             Me.Dispose()
         End If
 
@@ -1218,8 +1206,8 @@ Public Class frmTestModule
             If Browse Then
                 Me.Dispose()
             Else
-                Dim si As New Reg
-                si.Show()
+                Dim regForm As New Reg
+                regForm.Show()
                 Me.Dispose()
             End If
 
@@ -1239,34 +1227,32 @@ Public Class frmTestModule
 
             If openfileDialog1.FileName <> "" Then
 
-                Dim objfiledir As Object = ProgramData_Path() + "\Temp"
-                If (Directory.Exists(objfiledir)) Then
-                    Directory.Delete(objfiledir, True)
-                End If
-                Directory.CreateDirectory(objfiledir)
                 Dim tempdir As String = ProgramData_Path() + "\Temp"
+                If (Directory.Exists(tempdir)) Then
+                    Directory.Delete(tempdir, True)
+                End If
+                Directory.CreateDirectory(tempdir)
                 Dim pos As Integer = openfileDialog1.FileName.Trim.LastIndexOfAny({"\"c, "/"c})
                 Dim newName As String = openfileDialog1.FileName.Substring(pos + 1, openfileDialog1.FileName.Length() - pos - 1)
                 Dim stringFolder() = newName.Split(".")
                 Dim folderName = stringFolder(0)
 
                 Dim stringFolder2() = folderName.Split("\")
-                Dim name3 = stringFolder2(stringFolder2.Length - 1)
+                Dim authName = stringFolder2(stringFolder2.Length - 1)
 
-                Dim oldFileLoc As String = ProgramData_Path() + "\Temp" + "\" + name3 + ".zip"
-                Dim newFileLoc As String = ProgramData_Path() + "\Temp" + "\" + name3 + ".zip"
-                Dim newDir As String = ProgramData_Path() + "\Temp" + "\" + name3
-                File.Copy(openfileDialog1.FileName.Trim, newFileLoc.Trim)
-                System.IO.Compression.ZipFile.ExtractToDirectory(newFileLoc.Trim, newDir)
+                Dim zipFileLoc As String = ProgramData_Path() + "\Temp" + "\" + authName + ".zip"
+                Dim newDir As String = ProgramData_Path() + "\Temp" + "\" + authName
+                File.Copy(openfileDialog1.FileName.Trim, zipFileLoc.Trim)
+                System.IO.Compression.ZipFile.ExtractToDirectory(zipFileLoc.Trim, newDir)
                 If File.Exists(newDir + "\exam.enc") Then
 
-                    Dim myreader As String = System.IO.File.ReadAllText(newDir + "\exam.enc")
+                    Dim examEncText As String = System.IO.File.ReadAllText(newDir + "\exam.enc")
 
-                    Dim myused As Integer = myreader.Trim.LastIndexOf("_")
+                    Dim lastUnderscore As Integer = examEncText.Trim.LastIndexOf("_")
 
-                    Dim trimmed As String = (myreader.Substring(0, myused))
-                    Dim directoryName As Object = ProgramData_Path() + "\" + trimmed.Trim
-                    If Not IsInsideProgramData(CStr(directoryName)) Then
+                    Dim moduleFolderName As String = (examEncText.Substring(0, lastUnderscore))
+                    Dim directoryName As String = ProgramData_Path() + "\" + moduleFolderName.Trim
+                    If Not IsInsideProgramData(directoryName) Then
                         MsgBox("Please select .auth file for test module.", MsgBoxStyle.Information, "Add Test Module")
                         If (Directory.Exists(tempdir)) Then
                             Directory.Delete(tempdir, True)
@@ -1302,8 +1288,8 @@ Public Class frmTestModule
                             End Try
                         Else
                             MsgBox("Exam replacing cancelled", MsgBoxStyle.Information, "Exam Already Exists")
-                            If (File.Exists(oldFileLoc.Trim)) Then
-                                File.Delete(oldFileLoc)
+                            If (File.Exists(zipFileLoc.Trim)) Then
+                                File.Delete(zipFileLoc)
                             End If
                             If (Directory.Exists(tempdir)) Then
                                 Directory.Delete(tempdir, True)
@@ -1326,8 +1312,8 @@ Public Class frmTestModule
 
 
                     End If
-                    If (File.Exists(oldFileLoc.Trim)) Then
-                        File.Delete(oldFileLoc)
+                    If (File.Exists(zipFileLoc.Trim)) Then
+                        File.Delete(zipFileLoc)
                     End If
                     If (Directory.Exists(tempdir)) Then
                         Directory.Delete(tempdir, True)
@@ -1348,7 +1334,7 @@ Public Class frmTestModule
     End Sub
     Private Function IsInsideProgramData(ByVal target As String) As Boolean
         Try
-            Dim baseDir As String = System.IO.Path.GetFullPath(CStr(ProgramData_Path())).TrimEnd("\"c) + System.IO.Path.DirectorySeparatorChar
+            Dim baseDir As String = System.IO.Path.GetFullPath(ProgramData_Path()).TrimEnd("\"c) + System.IO.Path.DirectorySeparatorChar
             Dim fullTarget As String = System.IO.Path.GetFullPath(target).TrimEnd("\"c)
             Return fullTarget.StartsWith(baseDir, StringComparison.OrdinalIgnoreCase)
         Catch
@@ -1391,9 +1377,7 @@ Public Class frmTestModule
             g.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
             g.DrawImage(image, 0, 0, targetWidth, targetHeight)
         End Using
-        Dim bmp As New Bitmap(target)
-        target.Dispose()
-        Return bmp
+        Return target
     End Function
 
 
@@ -1408,15 +1392,15 @@ Public Class frmTestModule
     End Sub
 
     Private Sub AboutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click
-        Dim thelp As New About
-        thelp.ShowDialog()
+        Dim aboutForm As New About
+        aboutForm.ShowDialog()
     End Sub
 
-    Public Function GetFile(ByVal filename As String, ByVal newFile As String) As Boolean
+    Public Function GetFile(ByVal url As String, ByVal newFile As String) As Boolean
         System.Net.ServicePointManager.SecurityProtocol =
                    System.Net.SecurityProtocolType.Tls12
         Dim Request As System.Net.HttpWebRequest
-        Request = System.Net.WebRequest.Create(filename)
+        Request = System.Net.WebRequest.Create(url)
         '== Ready to try to download the file.
         Try
             Dim Response As System.Net.HttpWebResponse = Request.GetResponse
@@ -1453,19 +1437,18 @@ Public Class frmTestModule
         If File.Exists(Latest) Then
             File.Delete(Latest)
         End If
-        Dim filename As String = "https://dalnofen.example/CBTUpdates/Engine.xml"
+        Dim url As String = "https://dalnofen.example/CBTUpdates/Engine.xml"
         Dim version As String = ""
-        Dim DwldLink As String = ""
         Dim myversion As String
         myversion = My.Application.Info.Version.ToString
         Try
 
             If System.Net.NetworkInformation.NetworkInterface.GetIsNetworkAvailable Then
-                Dim ns As Boolean = False
+                Dim downloaded As Boolean = False
                 System.Net.ServicePointManager.SecurityProtocol =
                        System.Net.SecurityProtocolType.Tls12
-                ns = GetFile(filename, Latest)
-                If ns Then
+                downloaded = GetFile(url, Latest)
+                If downloaded Then
                     Dim xmlDoc As New System.Xml.XmlDocument()
                     xmlDoc.XmlResolver = Nothing
 
@@ -1475,7 +1458,6 @@ Public Class frmTestModule
                     xmlnode = xmlDoc.SelectNodes("Engine")
                     For Each node As Xml.XmlNode In xmlnode
                         version = node.ChildNodes.Item(0).InnerText
-                        DwldLink = (node.ChildNodes.Item(1).InnerText)
                         DwLink = (node.ChildNodes.Item(2).InnerText)
 
                     Next
@@ -1489,12 +1471,12 @@ Public Class frmTestModule
                 Dim SoftwareVer As String = ""
                 Dim AppVer As String = ""
 
-                Dim ar_line1() As String
-                Dim ar_line2() As String
-                ar_line1 = Split(Trim(version), ".")
-                ar_line2 = Split(Trim(myversion), ".")
-                SoftwareVer = Trim(ar_line1(0)) + "." + Trim(ar_line1(1)) + "." + Trim(ar_line1(2)) + "." + Trim(ar_line1(3))
-                AppVer = Trim(ar_line2(0)) + "." + Trim(ar_line2(1)) + "." + Trim(ar_line2(2)) + "." + Trim(ar_line2(3))
+                Dim latestParts() As String
+                Dim appParts() As String
+                latestParts = Split(Trim(version), ".")
+                appParts = Split(Trim(myversion), ".")
+                SoftwareVer = Trim(latestParts(0)) + "." + Trim(latestParts(1)) + "." + Trim(latestParts(2)) + "." + Trim(latestParts(3))
+                AppVer = Trim(appParts(0)) + "." + Trim(appParts(1)) + "." + Trim(appParts(2)) + "." + Trim(appParts(3))
                 If New Version(SoftwareVer) > New Version(AppVer) Then 'compared part by part as numbers
                     'There is an update available
                     Return True
@@ -1626,8 +1608,8 @@ Public Class frmTestModule
         If fullver Then
             Application.Exit()
         Else
-            Dim si As New Reg
-            si.Show()
+            Dim regForm As New Reg
+            regForm.Show()
             Me.Dispose()
         End If
 
@@ -1678,18 +1660,11 @@ Public Class frmTestModule
 
             If openfileDialog1.FileName <> "" Then
                 Dim sourceImage As Image = Image.FromFile(openfileDialog1.FileName)
-                Dim BNW As Image = ResizeImage(sourceImage, New Size(1242, 97))
-                Dim nImage As Bitmap = New Bitmap(BNW)
-                Dim BitMap1 As Bitmap = New Bitmap(nImage)
-
-                nImage.Dispose()
-                BNW.Dispose()
+                Dim logo As Image = ResizeImage(sourceImage, New Size(1242, 97))
                 sourceImage.Dispose()
 
-                Dim print As Bitmap = New Bitmap(BitMap1)
-                BitMap1.Dispose()
-                print.Save(IO.Path.GetFullPath(My.Application.Info.DirectoryPath & "\custombanner.png"))
-                print.Dispose()
+                logo.Save(IO.Path.GetFullPath(My.Application.Info.DirectoryPath & "\custombanner.png"))
+                logo.Dispose()
 
                 PictureBox1.ImageLocation = IO.Path.GetFullPath(My.Application.Info.DirectoryPath + "\custombanner.png")
                 PictureBox1.SizeMode = PictureBoxSizeMode.Normal
@@ -1746,8 +1721,8 @@ Public Class frmTestModule
     Sub cmdImportTestUrl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdImportTestUrl.Click
         Browse = True
         If System.Net.NetworkInformation.NetworkInterface.GetIsNetworkAvailable Then
-            Dim si As New frmDownloadTest
-            si.Show()
+            Dim downloadForm As New frmDownloadTest
+            downloadForm.Show()
             Me.Dispose()
         Else
             MsgBox("Please check your Internet connection", vbInformation, "Internet Connection Unavailable")
@@ -1760,15 +1735,15 @@ Public Class frmTestModule
         Browse = True
         If System.Net.NetworkInformation.NetworkInterface.GetIsNetworkAvailable Then
             frmDownloadTest.usrresp = False
-            Dim filename As String = "https://www.lannozos.example/library/libinfo.xml"
+            Dim url As String = "https://www.lannozos.example/library/libinfo.xml"
             Dim newFile As String = My.Application.Info.DirectoryPath + "\libinfo.xml"
             If File.Exists(newFile) Then
                 File.Delete(newFile)
             End If
-            Dim ns As Boolean = GetFile(filename, newFile)
-            If ns Then
-                Dim si As New BrowseTestModules
-                si.Show()
+            Dim downloaded As Boolean = GetFile(url, newFile)
+            If downloaded Then
+                Dim libraryForm As New BrowseTestModules
+                libraryForm.Show()
                 RemoveControls()
                 LoadFormControls()
                 Me.Close()
@@ -1815,18 +1790,11 @@ Public Class frmTestModule
 
             If openfileDialog1.FileName <> "" Then
                 Dim sourceImage As Image = Image.FromFile(openfileDialog1.FileName)
-                Dim BNW As Image = ResizeImage(sourceImage, New Size(1242, 110))
-                Dim nImage As Bitmap = New Bitmap(BNW)
-                Dim BitMap1 As Bitmap = New Bitmap(nImage)
-
-                nImage.Dispose()
-                BNW.Dispose()
+                Dim logo As Image = ResizeImage(sourceImage, New Size(1242, 110))
                 sourceImage.Dispose()
 
-                Dim print As Bitmap = New Bitmap(BitMap1)
-                BitMap1.Dispose()
-                print.Save(IO.Path.GetFullPath(My.Application.Info.DirectoryPath & "\custombanner.png"))
-                print.Dispose()
+                logo.Save(IO.Path.GetFullPath(My.Application.Info.DirectoryPath & "\custombanner.png"))
+                logo.Dispose()
 
                 PictureBox1.ImageLocation = IO.Path.GetFullPath(My.Application.Info.DirectoryPath + "\custombanner.png")
                 PictureBox1.SizeMode = PictureBoxSizeMode.Normal
@@ -1871,8 +1839,8 @@ Public Class frmTestModule
     End Sub
     Private Sub AddTestModuleUrlToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AddTestModuleUrlToolStripMenuItem.Click
         If System.Net.NetworkInformation.NetworkInterface.GetIsNetworkAvailable Then
-            Dim si As New frmDownloadTest
-            si.Show()
+            Dim downloadForm As New frmDownloadTest
+            downloadForm.Show()
             Me.Dispose()
         Else
             MsgBox("Please check your Internet connection", vbInformation, "Internet Connection Unavailable")
@@ -1918,8 +1886,8 @@ Public Class frmTestModule
     Private Sub AddLessonUrlToolStripMenuItem_Click(sender As Object, e As EventArgs)
         Browse = True
         If System.Net.NetworkInformation.NetworkInterface.GetIsNetworkAvailable Then
-            Dim si As New frmDownloadLesson
-            si.Show()
+            Dim lessonForm As New frmDownloadLesson
+            lessonForm.Show()
             Me.Dispose()
         Else
             MsgBox("Please check your Internet connection", vbInformation, "Internet Connection Unavailable")
@@ -1933,8 +1901,8 @@ Public Class frmTestModule
         If fullver Then
             Application.Exit()
         Else
-            Dim si As New Reg
-            si.Show()
+            Dim regForm As New Reg
+            regForm.Show()
             Me.Dispose()
         End If
 
@@ -1950,18 +1918,11 @@ Public Class frmTestModule
 
             If openfileDialog1.FileName <> "" Then
                 Dim sourceImage As Image = Image.FromFile(openfileDialog1.FileName)
-                Dim BNW As Image = ResizeImage(sourceImage, New Size(1242, 110))
-                Dim nImage As Bitmap = New Bitmap(BNW)
-                Dim BitMap1 As Bitmap = New Bitmap(nImage)
-
-                nImage.Dispose()
-                BNW.Dispose()
+                Dim logo As Image = ResizeImage(sourceImage, New Size(1242, 110))
                 sourceImage.Dispose()
 
-                Dim print As Bitmap = New Bitmap(BitMap1)
-                BitMap1.Dispose()
-                print.Save(IO.Path.GetFullPath(My.Application.Info.DirectoryPath & "\custombanner.png"))
-                print.Dispose()
+                logo.Save(IO.Path.GetFullPath(My.Application.Info.DirectoryPath & "\custombanner.png"))
+                logo.Dispose()
 
                 PictureBox1.ImageLocation = IO.Path.GetFullPath(My.Application.Info.DirectoryPath + "\custombanner.png")
                 PictureBox1.SizeMode = PictureBoxSizeMode.Normal
