@@ -23,7 +23,6 @@ Public Class frmaudiovideo
     End Sub
 
     Private Sub frmaudiovideo_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        Dim cancel As Boolean = e.Cancel
         Select Case e.CloseReason
             Case CloseReason.UserClosing
 
@@ -32,7 +31,6 @@ Public Class frmaudiovideo
                 AxWindowsMediaPlayer1.Dispose()
                 AxWindowsMediaPlayer1 = Nothing
                 MyBase.Dispose()
-                e.Cancel = cancel
         End Select
     End Sub
 End Class

@@ -15,17 +15,11 @@ Public Class frmcustomizeexam
         strexname = strexamname
     End Sub
     ''' <summary>
-    ''' Only a close started by the user disposes the form here. e.Cancel is written back with the
-    ''' value it already had.
+    ''' Only a close started by the user disposes the form here.
     ''' </summary>
     Private Sub frmcustomizeexam_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim anyClosing As Boolean
-        Dim Closingreason As CloseReason
-        anyClosing = e.Cancel
-        Closingreason = e.CloseReason
-        If Closingreason = CloseReason.UserClosing Then
+        If e.CloseReason = CloseReason.UserClosing Then
             Me.Dispose()
-            e.Cancel = anyClosing
         End If
     End Sub
     Private Sub frmcustomizeexam_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -11,18 +11,13 @@ Public Class frmexamproperties
     ''' this event again with a different CloseReason, so that call does not re-enter this branch.
     ''' </summary>
     Private Sub frmexamproperties_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim cancelValue As Boolean = e.Cancel
         Select Case e.CloseReason
             Case CloseReason.UserClosing
                 Application.Exit()
-                ' Puts e.Cancel back to the value it held on entry, whatever Application.Exit did
-                ' to it.
-                e.Cancel = cancelValue
                 Try
                     ' With no network the report is skipped, and any failure below is swallowed so
                     ' closing never shows an error.
-                    Dim available = System.Net.NetworkInformation.NetworkInterface.GetIsNetworkAvailable
-                    If available = True Then
+                    If System.Net.NetworkInformation.NetworkInterface.GetIsNetworkAvailable Then
 
                         ' Forces TLS 1.2 for the whole process, since the .NET 4.5 default does
                         ' not include it.
@@ -30,11 +25,10 @@ Public Class frmexamproperties
                         Dim dataStream As Stream = Nothing
                         Dim uristring As New Uri("https://www.productreg.example/myphp.php")
                         Dim req As HttpWebRequest = DirectCast(WebRequest.Create(uristring), HttpWebRequest)
-                        Dim pro_ide = StrPid
                         Dim Host As String = Dns.GetHostName()
                         Dim IP As IPHostEntry = Dns.GetHostEntry(Host)
                         Dim Name As String = IP.HostName
-                        Dim postdata As String = "productidvalue=" & pro_ide & "&hname=" & Name
+                        Dim postdata As String = "productidvalue=" & StrPid & "&hname=" & Name
                         Dim sentdata As Byte() = Encoding.UTF8.GetBytes(postdata)
                         req.Method = "POST"
                         req.ContentType = "application/x-www-form-urlencoded"

@@ -324,10 +324,6 @@ Public Class frminstructions
         struniquefilename = Replace(struniquefilename, "@", "")
         struniquefilename = Replace(struniquefilename, "-", "")
 
-        Dim rannum As String = struniquefilename
-
-        struniquefilename = rannum
-
         Return struniquefilename
 
     End Function

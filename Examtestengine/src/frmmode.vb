@@ -22,16 +22,12 @@ Public Class frmmode
 
     ''' <summary>
     ''' Only a user close ends the whole program. Application.Exit closes forms with the reason
-    ''' ApplicationExitCall, so this branch does not run again. e.Cancel is put back to the value it
-    ''' came in with.
+    ''' ApplicationExitCall, so this branch does not run again.
     ''' </summary>
     Private Sub frmmode_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        Dim cancelvalue As Boolean = e.Cancel
-        Dim reason As CloseReason = e.CloseReason
-        If reason = CloseReason.UserClosing Then
+        If e.CloseReason = CloseReason.UserClosing Then
             close_video()
             Application.Exit()
-            e.Cancel = cancelvalue
         End If
     End Sub
 
@@ -51,8 +47,6 @@ Public Class frmmode
                 Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Ssl3 Or Net.SecurityProtocolType.Tls Or Net.SecurityProtocolType.Tls11 Or Net.SecurityProtocolType.Tls12
                 requri = New Uri("https://registration.example/myphp.php")
                 req = Net.WebRequest.Create(requri)
-                Dim strproductid As String
-                strproductid = StrPid
                 Dim hostname As String
                 Dim hostentry As Net.IPHostEntry
                 hostname = System.Net.Dns.GetHostName              'this item gives hosting name
@@ -61,7 +55,7 @@ Public Class frmmode
                 hname = hostentry.HostName
                 ' The body is form-encoded as productidvalue=...&hname=..., with the values
                 ' appended as they are.
-                Dim senddata As String = "productidvalue=" + strproductid + "&hname=" + hname
+                Dim senddata As String = "productidvalue=" + StrPid + "&hname=" + hname
                 Dim values As Byte() = System.Text.Encoding.UTF8.GetBytes(senddata)
                 req.Method = "POST"
                 req.ContentType = "application/x-www-form-urlencoded"
@@ -239,7 +233,6 @@ Public Class frmmode
 
     Private Sub mnuexam_click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         rdoexammode.Checked = True
-        Dim item As ToolStripDropDownItem = DirectCast(sender, ToolStripDropDownItem)
         butnext_Click(butnext, New System.EventArgs())
     End Sub
 
@@ -304,7 +297,7 @@ Public Class frmmode
         butclearbookmark.Left = rdobookmarkexam.Left + rdobookmarkexam.Width + 5
         butclearbookmark.Top = rdobookmarkexam.Top
         butclearbookmark.Text = "Clear"
-        ToolTip1.SetToolTip(CType(butclearbookmark, Control), "Clears all Bookmarked questions")
+        ToolTip1.SetToolTip(butclearbookmark, "Clears all Bookmarked questions")
         panelselexam.Controls.Add(butclearbookmark)
         ' Attached to MouseDown, so activating the button from the keyboard does not run the
         ' handler.
@@ -323,7 +316,7 @@ Public Class frmmode
         butclearincorrect.Left = rdoincorquesexam.Left + rdoincorquesexam.Width + 30
         butclearincorrect.Top = rdoincorquesexam.Top
         butclearincorrect.Text = "Clear"
-        ToolTip1.SetToolTip(CType(butclearincorrect, Control), "Clears all Incorrect questions")
+        ToolTip1.SetToolTip(butclearincorrect, "Clears all Incorrect questions")
         panelselexam.Controls.Add(butclearincorrect)
         AddHandler butclearincorrect.MouseDown, AddressOf butclearincorrect_click
     End Sub
@@ -621,8 +614,7 @@ Public Class frmmode
                 Exit Sub
             End If
         End If
-        Dim strdate As String = DateTime.Now.ToString("d MMM yyyy")
-        gstrExamDate = strdate
+        gstrExamDate = DateTime.Now.ToString("d MMM yyyy")
         ' hh is the 12-hour clock and no AM/PM marker is written.
         gstrExamTime = DateTime.Now.ToString("hh:mm:ss")
     End Sub
@@ -814,7 +806,6 @@ Public Class frmmode
         filname = Replace(filname, ".", "")
         filname = Replace(filname, "@", "")
         filname = Replace(filname, "-", "")
-        Dim rdm As New Random
         filname = filname + "_loc"
 
         Return filname

@@ -13,11 +13,9 @@ Public Class frmuserresultslogin
     End Sub
 
     Private Sub frmuserresultslogin_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim bcancel As Boolean = e.Cancel
         Select Case e.CloseReason
             Case CloseReason.UserClosing
                 Application.Exit()
-                e.Cancel = bcancel
 
                 Try
                     If NetworkInterface.GetIsNetworkAvailable() Then
@@ -25,11 +23,10 @@ Public Class frmuserresultslogin
                         Dim stream As Stream = Nothing
                         Dim uri As New Uri("https://www.registration.example/myphp.php")
                         Dim request As HttpWebRequest = DirectCast(WebRequest.Create(uri), HttpWebRequest)
-                        Dim strproductid As String = StrPid
                         Dim strhname As String = System.Net.Dns.GetHostName()
                         Dim ipHostEntry As Net.IPHostEntry = System.Net.Dns.GetHostEntry(strhname)
                         Dim strscname As String = ipHostEntry.HostName
-                        Dim candinfoadd As String = "productidvalue=" + strproductid + "&hname=" + strscname
+                        Dim candinfoadd As String = "productidvalue=" + StrPid + "&hname=" + strscname
                         Dim byteCandinfoAdd() As Byte = System.Text.Encoding.UTF8.GetBytes(candinfoadd)
                         request.Method = "POST"
                         request.ContentType = "application/x-www-form-urlencoded"

@@ -361,16 +361,12 @@ namespace Examtestengine
 
         private void frmwatermarktext_FormClosing(object sender, FormClosingEventArgs e)
         {
-            bool cancel = e.Cancel;
-            var closeReason = e.CloseReason;
-            switch (closeReason)
+            switch (e.CloseReason)
             {
-                // Only a close started by the user is handled here. The Cancel flag is put back to
-                // the value it had on entry.
+                // Only a close started by the user is handled here.
                 case CloseReason.UserClosing:
                     {
                         Dispose();
-                        e.Cancel = cancel;
                         break;
                     }
             }
@@ -448,7 +444,7 @@ namespace Examtestengine
             dialog.DefaultExt = ".jpg";
             // The browse dialog opens in the program folder, where earlier copies of watermark
             // images sit.
-            dialog.InitialDirectory = Conversions.ToString(modcon.App_path());
+            dialog.InitialDirectory = modcon.App_path();
             if (dialog.ShowDialog() == DialogResult.OK)
             {
                 filepath = dialog.FileName;
@@ -483,7 +479,7 @@ namespace Examtestengine
         {
             // Builds the destination as the program folder plus the bare file name. For example,
             // choosing "D:\pics\logo.jpg" gives App_path() + "\logo.jpg".
-            string strpass = Conversions.ToString(Operators.ConcatenateObject(Operators.ConcatenateObject(modcon.App_path(), @"\"), strfilename1));
+            string strpass = modcon.App_path() + @"\" + strfilename1;
             // A file of that name already in the program folder is replaced by the newly chosen
             // one, unless it is the chosen file itself. File.Copy throws if the source cannot be
             // read or the folder cannot be written.

@@ -82,7 +82,7 @@ Public Module modcon
     ''' <summary>
     ''' The folder of the test module the simulator was started on.
     ''' </summary>
-    Public Function App_path()
+    Public Function App_path() As String
         Return gstrmodulepath
     End Function
 
