@@ -318,7 +318,7 @@ Public Class SimulatorTests
             Assert.Equal("Save As", dialogs.Messages(1).Split(" "c)(0) & " " & dialogs.Messages(1).Split(" "c)(1))
         End Using
         Dim report = OpenForm(Of frmscorereportviewer)()
-        Assert.Contains("Switching", Find(report, "RichTextBox1").Text)
+        Assert.Contains("Switching", Find(report, "rtxtreport").Text)
         Assert.Equal("Score Obtained: 2", Find(report, "lblscoreobt").Text)
     End Sub
 

@@ -52,53 +52,53 @@ Public Class frmadminlogindetails
         Try
 
             Dim request As HttpWebRequest
-            Dim uri As Uri
+            Dim loginuri As Uri
 
             'Start the web request
             Dim resp As WebResponse
             If (NetworkInterface.GetIsNetworkAvailable()) Then
 
                 ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls Or SecurityProtocolType.Tls11 Or SecurityProtocolType.Tls12
-                Dim rs As Stream = Nothing
-                uri = New Uri(gserverurl & "/desktop_login.php")
+                Dim requeststream As Stream = Nothing
+                loginuri = New Uri(gserverurl & "/desktop_login.php")
                 'Start the web request
-                request = DirectCast(WebRequest.Create(uri), HttpWebRequest)
-                Dim paramters As String = ""
-                paramters = "&uemail=" & txtemailid.Text & "&pwd=" & Uri.EscapeDataString(txtpassword.Text)
-                Dim bytedata As Byte() = Encoding.UTF8.GetBytes(paramters)
+                request = DirectCast(WebRequest.Create(loginuri), HttpWebRequest)
+                Dim parameters As String = ""
+                parameters = "&uemail=" & txtemailid.Text & "&pwd=" & Uri.EscapeDataString(txtpassword.Text)
+                Dim bytedata As Byte() = Encoding.UTF8.GetBytes(parameters)
                 request.Method = "POST"
                 request.ContentType = "application/x-www-form-urlencoded"
-                rs = request.GetRequestStream()
-                rs.Write(bytedata, 0, bytedata.Length)
-                rs.Close()
+                requeststream = request.GetRequestStream()
+                requeststream.Write(bytedata, 0, bytedata.Length)
+                requeststream.Close()
                 resp = request.GetResponse()
                 Dim stream As Stream = resp.GetResponseStream()
-                Dim obj As StreamReader = New StreamReader(stream)
-                Dim srr As String = obj.ReadToEnd()
-                If srr = 0 Then
+                Dim reader As StreamReader = New StreamReader(stream)
+                Dim strresponse As String = reader.ReadToEnd()
+                If strresponse = 0 Then
                     MsgBox("Password provided for your email-id is incorrect")
-                ElseIf srr = 1 Then
+                ElseIf strresponse = 1 Then
                     MsgBox("login successfull")
                     save_useraccountdetails_tolocaldatabase()
                     MyBase.Dispose()
-                ElseIf srr = 2 Then
+                ElseIf strresponse = 2 Then
                     MsgBox("Your account is not activated.Please activate your account by clicking link in Email is sent to your Registered Email ID.")
                     update_admin_logintable()
                     MyBase.Dispose()
-                ElseIf srr = 3 Then
+                ElseIf strresponse = 3 Then
                     MsgBox("You Email ID is now registered.Please activate your account by clicking link in Email is sent to your Registered Email ID. ")
                     update_admin_logintable()
                     MyBase.Dispose()
-                ElseIf srr = 4 Then
+                ElseIf strresponse = 4 Then
                     MsgBox("Error occured,4")
                     update_admin_logintable()
 
-                ElseIf srr = 5 Then
+                ElseIf strresponse = 5 Then
                     MsgBox("Error occured,5")
                     update_admin_logintable()
 
                 End If
-                obj.Close()
+                reader.Close()
                 stream.Close()
                 resp.Close()
             Else
@@ -111,28 +111,28 @@ Public Class frmadminlogindetails
     End Sub
 
     Private Sub save_useraccountdetails_tolocaldatabase()
-        Dim cmdtst As OleDbCommand = New OleDbCommand("select * from admin_login where useremailid=?", con)
-        cmdtst.Parameters.AddWithValue("?", txtemailid.Text)
-        Dim dr As OleDbDataReader = cmdtst.ExecuteReader
+        Dim cmd As OleDbCommand = New OleDbCommand("select * from admin_login where useremailid=?", con)
+        cmd.Parameters.AddWithValue("?", txtemailid.Text)
+        Dim dr As OleDbDataReader = cmd.ExecuteReader
         blnexists = dr.HasRows
         dr.Close()
         If Not blnexists Then
             ' Only a salted hash of the password is kept: a random salt and the PBKDF2 key, in Base64.
             Dim hash As New System.Security.Cryptography.Rfc2898DeriveBytes(txtpassword.Text, 16, 10000)
-            cmdtst = New OleDbCommand("insert into admin_login(useremailid,userpass,logged) values(?,?," & True & ")", con)
-            cmdtst.Parameters.AddWithValue("?", txtemailid.Text)
-            cmdtst.Parameters.AddWithValue("?", Convert.ToBase64String(hash.Salt) & ":" & Convert.ToBase64String(hash.GetBytes(32)))
-            cmdtst.ExecuteNonQuery()
+            cmd = New OleDbCommand("insert into admin_login(useremailid,userpass,logged) values(?,?," & True & ")", con)
+            cmd.Parameters.AddWithValue("?", txtemailid.Text)
+            cmd.Parameters.AddWithValue("?", Convert.ToBase64String(hash.Salt) & ":" & Convert.ToBase64String(hash.GetBytes(32)))
+            cmd.ExecuteNonQuery()
         Else
-            cmdtst = New OleDbCommand("update admin_login set logged= True where useremailid=?", con)
-            cmdtst.Parameters.AddWithValue("?", txtemailid.Text)
-            cmdtst.ExecuteNonQuery()
+            cmd = New OleDbCommand("update admin_login set logged= True where useremailid=?", con)
+            cmd.Parameters.AddWithValue("?", txtemailid.Text)
+            cmd.ExecuteNonQuery()
         End If
     End Sub
     Private Sub update_admin_logintable()
-        Dim cmdtst As OleDbCommand = New OleDbCommand("update admin_login set logged= False where useremailid=?", con)
-        cmdtst.Parameters.AddWithValue("?", txtemailid.Text)
-        cmdtst.ExecuteNonQuery()
+        Dim cmd As OleDbCommand = New OleDbCommand("update admin_login set logged= False where useremailid=?", con)
+        cmd.Parameters.AddWithValue("?", txtemailid.Text)
+        cmd.ExecuteNonQuery()
     End Sub
     Public Function IsAlphaNum(ByVal sString As String) As Boolean
         If sString Like "*[!0-9A-Za-z.@_-]*" Then
@@ -145,15 +145,15 @@ Public Class frmadminlogindetails
     Public Function IsValidEmail(ByVal Email As String) As Boolean
         If IsAlphaNum(Email) = True Then
             IsValidEmail = True
-            Dim A, B, C, D, E, F, G As Integer
-            D = InStr(1, Email, " ", vbTextCompare)
-            B = InStrRev(Email, "@", -1, vbTextCompare)
-            A = InStr(1, Email, "@", vbTextCompare)
-            E = InStr(1, Email, "@.", vbTextCompare)
-            F = InStr(1, Email, ".@", vbTextCompare)
-            C = InStr(A + 2, Email, ".", vbTextCompare)
-            G = InStr(A + 2, Email, "..", vbTextCompare)
-            If E > 0 Or F > 0 Or B <> A Or D > 0 Or A = 0 Or C = 0 Or G > 0 Or Strings.Right(Email, 1) = "." Then
+            Dim intfirstat, intlastat, intdotafterat, intspace, intatdot, intdotat, intdoubledot As Integer
+            intspace = InStr(1, Email, " ", vbTextCompare)
+            intlastat = InStrRev(Email, "@", -1, vbTextCompare)
+            intfirstat = InStr(1, Email, "@", vbTextCompare)
+            intatdot = InStr(1, Email, "@.", vbTextCompare)
+            intdotat = InStr(1, Email, ".@", vbTextCompare)
+            intdotafterat = InStr(intfirstat + 2, Email, ".", vbTextCompare)
+            intdoubledot = InStr(intfirstat + 2, Email, "..", vbTextCompare)
+            If intatdot > 0 Or intdotat > 0 Or intlastat <> intfirstat Or intspace > 0 Or intfirstat = 0 Or intdotafterat = 0 Or intdoubledot > 0 Or Strings.Right(Email, 1) = "." Then
                 IsValidEmail = False
             End If
         Else

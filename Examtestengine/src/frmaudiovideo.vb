@@ -1,12 +1,12 @@
 Imports System.Drawing.Image
 Namespace Examtestengine
 Public Class frmaudiovideo
-    Dim strtmpname As String = ""
-    Sub New(ByVal tmpval As String)
+    Dim strmediafile As String = ""
+    Sub New(ByVal strfile As String)
 
         ' This call is required by the designer.
         InitializeComponent()
-        strtmpname = tmpval
+        strmediafile = strfile
         ' Add any initialization after the InitializeComponent() call.
 
     End Sub
@@ -14,7 +14,7 @@ Public Class frmaudiovideo
         fetch_audiovideofile()
     End Sub
     Private Sub fetch_audiovideofile()
-        Me.AxWindowsMediaPlayer1.URL = App_path() & "\" & strtmpname
+        Me.AxWindowsMediaPlayer1.URL = App_path() & "\" & strmediafile
         Me.AxWindowsMediaPlayer1.settings.autoStart = True
 
     End Sub

@@ -148,19 +148,19 @@ Public Class frmcatsubcatscore
     ''' percent rule, and any other value returns "".
     ''' </summary>
     Private Function functoret_catres(ByVal intcatper As Short, ByVal intcatmaxscore As Short, ByVal curcatind As Short, ByVal strstat As String) As String
-        Dim intcatpassper As Short
-        Dim ExpPer As Integer
+        Dim intcatpassscore As Short
+        Dim intmarks As Integer
         Dim catres As String = ""
 
-        intcatpassper = fetch_catpassscore(curcatind)
+        intcatpassscore = fetch_catpassscore(curcatind)
 
         Select Case strstat
             Case "y"
                 ' Turns the rounded percentage back into marks so it can be compared with the pass
                 ' score, which is also in marks. Example: 78% of 9 is 7.02, stored as 7; with a
                 ' pass score of 6 the result is Pass.
-                ExpPer = (intcatper * intcatmaxscore) / 100
-                If ExpPer < intcatpassper Then
+                intmarks = (intcatper * intcatmaxscore) / 100
+                If intmarks < intcatpassscore Then
                     catres = "Fail"
                 Else
                     catres = "Pass"
@@ -214,20 +214,20 @@ Public Class frmcatsubcatscore
     End Function
 
     Private Function fetch_catmaxscore(ByVal curcatind As Integer) As Integer
-        Dim cmdcatpass As New OleDbCommand("select * from categories where [Index]=" & curcatind, con)
-        Dim drcatpass As OleDbDataReader
-        Dim catpass As Integer
+        Dim cmdcatmax As New OleDbCommand("select * from categories where [Index]=" & curcatind, con)
+        Dim drcatmax As OleDbDataReader
+        Dim catmax As Integer
 
-        drcatpass = cmdcatpass.ExecuteReader
+        drcatmax = cmdcatmax.ExecuteReader
 
-        If drcatpass.HasRows Then
-            drcatpass.Read()
+        If drcatmax.HasRows Then
+            drcatmax.Read()
             ' A null maximum becomes 0, which sends the caller to the 65 percent rule.
-            catpass = IIf(IsDBNull(drcatpass("catmaxscore")), 0, drcatpass("catmaxscore"))
+            catmax = IIf(IsDBNull(drcatmax("catmaxscore")), 0, drcatmax("catmaxscore"))
         End If
-        drcatpass.Close()
+        drcatmax.Close()
 
-        Return catpass
+        Return catmax
     End Function
 
     Private Function check_qid_existsin_questids(ByVal inttmpqid As Integer) As Boolean
@@ -282,7 +282,7 @@ Public Class frmcatsubcatscore
         Dim drmultcorrectans As OleDbDataReader
         Dim drmultselectedans As OleDbDataReader
         Dim BlnIsCorrect As Boolean
-        Dim IsCorrect As Integer
+        Dim intselectedanscount As Integer
         Dim inttmpcorrectanscount As Integer
         Dim shGrade As Short
 
@@ -304,12 +304,12 @@ Public Class frmcatsubcatscore
         drmultselectedans = cmdmultselectedans.ExecuteReader
         If drmultselectedans.HasRows Then
             drmultselectedans.Read()
-            IsCorrect = drmultselectedans(0)
+            intselectedanscount = drmultselectedans(0)
             drmultselectedans.Close()
         End If
 
         '*****count of selected answers = count of correct answers
-        If inttmpcorrectanscount = IsCorrect Then
+        If inttmpcorrectanscount = intselectedanscount Then
             cmdmultcorrectans = New OleDbCommand("SELECT [Index] FROM Answers where QId = " & shqid & " and CorrectAns = yes", con)
             drmultcorrectans = cmdmultcorrectans.ExecuteReader
 
@@ -380,20 +380,20 @@ Public Class frmcatsubcatscore
     End Sub
 
     Private Sub calculate_subcatwisescore(ByVal intcatind As Integer)
-        Dim datcats As New DataTable
-        Dim dadcats As OleDbDataAdapter
-        Dim strcatname As String
+        Dim datsubcats As New DataTable
+        Dim dadsubcats As OleDbDataAdapter
+        Dim strsubcatname As String
         Dim cmdques As OleDbCommand
         Dim drques As OleDbDataReader
         Dim intqid As Integer
         Dim strqtype, strsubqtype As String
-        Dim ShCatMaxScore As Integer
+        Dim ShSubcatMaxScore As Integer
         Dim shQuesGrade As Integer
         Dim intsubcatper As Integer
         Dim strsubcatres As String = ""
-        Dim catind As Integer
+        Dim subcatind As Integer
         Dim rind As Integer
-        Dim catsname As String = ""
+        Dim subcatname As String = ""
 
         Dim intsubcatid As Integer
 
@@ -404,16 +404,16 @@ Public Class frmcatsubcatscore
         dgsubcatwisescore.Rows.Clear()
 
         'fetching from subcategory table
-        dadcats = New OleDbDataAdapter("select * from Subcategory where maincatid=" & intcatind, con)
-        dadcats.Fill(datcats)
+        dadsubcats = New OleDbDataAdapter("select * from Subcategory where maincatid=" & intcatind, con)
+        dadsubcats.Fill(datsubcats)
 
-        For Each r As DataRow In datcats.Rows
+        For Each r As DataRow In datsubcats.Rows
             intsubcatid = r.Item("subcatid")
-            strcatname = r.Item("subcatname")
+            strsubcatname = r.Item("subcatname")
 
             CatCorAns = 0 'catwiseque grade counter
             CatTotQues = 0
-            ShCatMaxScore = 0 'fetch catwisemaxscore
+            ShSubcatMaxScore = 0 'fetch catwisemaxscore
 
             cmdques = New OleDbCommand("select * from Questions where CatInd=" & intcatind & " and subcatind=" & intsubcatid, con)
             drques = cmdques.ExecuteReader
@@ -424,13 +424,13 @@ Public Class frmcatsubcatscore
                 strsubqtype = drques("Subqtype")
 
                 If check_qid_existsin_questids(intqid) Then
-                    ShCatMaxScore = fetch_subcatmaxscore(intcatind, intsubcatid)
+                    ShSubcatMaxScore = fetch_subcatmaxscore(intcatind, intsubcatid)
 
                     shQuesGrade = fetch_categoryscore(intcatind, intqid)
                     CatTotQues = CatTotQues + shQuesGrade
 
-                    catind = intsubcatid
-                    catsname = strcatname
+                    subcatind = intsubcatid
+                    subcatname = strsubcatname
 
                     Select Case strqtype
                         Case "S"
@@ -454,26 +454,26 @@ Public Class frmcatsubcatscore
             drques.Close()
 
             If CatTotQues <> 0 Then
-                If ShCatMaxScore <> 0 Then
-                    intsubcatper = CatCorAns / ShCatMaxScore * 100
-                    strsubcatres = functoret_subcatres(intsubcatper, ShCatMaxScore, catind, "y", intcatind)
+                If ShSubcatMaxScore <> 0 Then
+                    intsubcatper = CatCorAns / ShSubcatMaxScore * 100
+                    strsubcatres = functoret_subcatres(intsubcatper, ShSubcatMaxScore, subcatind, "y", intcatind)
                 Else
                     ' Same fallback as for categories: the percentage is taken against the marks
                     ' of the attempted questions.
                     intsubcatper = CatCorAns / CatTotQues * 100
-                    strsubcatres = functoret_subcatres(intsubcatper, CatTotQues, catind, "n", intcatind)
+                    strsubcatres = functoret_subcatres(intsubcatper, CatTotQues, subcatind, "n", intcatind)
                 End If
 
                 dgsubcatwisescore.Rows.Add()
                 dgsubcatwisescore.Rows(rind).Cells(0).Value = rind + 1
-                dgsubcatwisescore.Rows(rind).Cells(0).Tag = catind
-                dgsubcatwisescore.Rows(rind).Cells(1).Value = catsname
+                dgsubcatwisescore.Rows(rind).Cells(0).Tag = subcatind
+                dgsubcatwisescore.Rows(rind).Cells(1).Value = subcatname
                 dgsubcatwisescore.Rows(rind).Cells(2).Value = intsubcatper
                 dgsubcatwisescore.Rows(rind).Cells(3).Value = strsubcatres
 
                 ' Entry format is subcategory id#result#main category index, split on "#" in
                 ' functo_ret_subcatgrade.
-                strsubcatresarr(UBound(strsubcatresarr, 1)) = catind & "#" & strsubcatres & "#" & intcatind
+                strsubcatresarr(UBound(strsubcatresarr, 1)) = subcatind & "#" & strsubcatres & "#" & intcatind
                 ReDim Preserve strsubcatresarr(UBound(strsubcatresarr, 1) + 1)
 
                 rind = rind + 1
@@ -483,19 +483,19 @@ Public Class frmcatsubcatscore
     End Sub
 
     Private Function fetch_subcatmaxscore(ByVal curcatind As Integer, ByVal intsubcatid As Integer) As Integer
-        Dim cmdsubcatpass As New OleDbCommand("select * from Subcategory where subcatid=" & intsubcatid & " and maincatid=" & curcatind, con)
-        Dim drsubcatpass As OleDbDataReader
-        Dim subcatpass As Integer
+        Dim cmdsubcatmax As New OleDbCommand("select * from Subcategory where subcatid=" & intsubcatid & " and maincatid=" & curcatind, con)
+        Dim drsubcatmax As OleDbDataReader
+        Dim subcatmax As Integer
 
-        drsubcatpass = cmdsubcatpass.ExecuteReader
+        drsubcatmax = cmdsubcatmax.ExecuteReader
 
-        If drsubcatpass.HasRows Then
-            drsubcatpass.Read()
-            subcatpass = IIf(IsDBNull(drsubcatpass("subcatmaxscore")), 0, drsubcatpass("subcatmaxscore"))
+        If drsubcatmax.HasRows Then
+            drsubcatmax.Read()
+            subcatmax = IIf(IsDBNull(drsubcatmax("subcatmaxscore")), 0, drsubcatmax("subcatmaxscore"))
         End If
-        drsubcatpass.Close()
+        drsubcatmax.Close()
 
-        Return subcatpass
+        Return subcatmax
     End Function
 
     ''' <summary>
@@ -503,16 +503,16 @@ Public Class frmcatsubcatscore
     ''' receives the subcategory id.
     ''' </summary>
     Private Function functoret_subcatres(ByVal intcatper As Short, ByVal intcatmaxscore As Short, ByVal cursubcatind As Short, ByVal strstat As String, ByVal intcatind As Integer) As String
-        Dim intcatpassper As Short
-        Dim ExpPer As Integer
+        Dim intcatpassscore As Short
+        Dim intmarks As Integer
         Dim catres As String = ""
 
-        intcatpassper = fetch_subcatpassscore(intcatind, cursubcatind)
+        intcatpassscore = fetch_subcatpassscore(intcatind, cursubcatind)
 
         Select Case strstat
             Case "y"
-                ExpPer = (intcatper * intcatmaxscore) / 100
-                If ExpPer < intcatpassper Then
+                intmarks = (intcatper * intcatmaxscore) / 100
+                If intmarks < intcatpassscore Then
                     catres = "Fail"
                 Else
                     catres = "Pass"
@@ -553,7 +553,7 @@ Public Class frmcatsubcatscore
         Dim intsubcatid As Integer
         Dim strstatus As String
         Dim intcatind As Integer
-        Dim strmustpass As Boolean
+        Dim blnmustpass As Boolean
 
         ' Stops at UBound - 1 to skip the empty slot that calculate_subcatwisescore always leaves
         ' at the end.
@@ -564,12 +564,12 @@ Public Class frmcatsubcatscore
             strstatus = strresarr(1)
             intcatind = strresarr(2)
 
-            strmustpass = functoret_subcatmustpass(intcatind, intsubcatid)
+            blnmustpass = functoret_subcatmustpass(intcatind, intsubcatid)
 
             ' A failing subcategory fails the category only when its subcatmustpass flag is set.
             ' The first such subcategory ends the loop.
             If strstatus = "Fail" Then
-                If strmustpass = True Then
+                If blnmustpass = True Then
                     strgrade = "Fail"
                     Exit For
                 End If
@@ -596,7 +596,7 @@ Public Class frmcatsubcatscore
         Dim ind As Integer
         Dim strcatres As String
         Dim intcatind As Integer
-        Dim strcatmustpass As Boolean
+        Dim blncatmustpass As Boolean
         Dim strsubcatres As String
 
         ' Cell 3 already holds the category's own result. Only a failing must-pass subcategory
@@ -604,7 +604,7 @@ Public Class frmcatsubcatscore
         For ind = 0 To dgcatwisescore.Rows.Count - 1
             intcatind = dgcatwisescore.Rows(ind).Cells(0).Tag
             strcatres = dgcatwisescore.Rows(ind).Cells(3).Value
-            strcatmustpass = functoret_catmustpass(intcatind)
+            blncatmustpass = functoret_catmustpass(intcatind)
             ' Overwrites dgsubcatwisescore, strsubcatresarr, CatCorAns and CatTotQues on every
             ' pass.
             calculate_subcatwisescore(intcatind)
@@ -614,7 +614,7 @@ Public Class frmcatsubcatscore
                 dgcatwisescore.Rows(ind).Cells(3).Value = strsubcatres
             Else
                 If strcatres = "Fail" Then
-                    If strcatmustpass Then
+                    If blncatmustpass Then
                         dgcatwisescore.Rows(ind).Cells(3).Value = strcatres
                     End If
                 End If

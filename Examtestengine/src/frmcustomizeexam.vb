@@ -1,16 +1,16 @@
 Namespace Examtestengine
 ''' <summary>
-''' Dialog for building a custom exam. strtmptext "a" creates a new exam and "e" edits the exam
+''' Dialog for building a custom exam. strmode "a" creates a new exam and "e" edits the exam
 ''' whose index is intexind. Any other value leaves both grids empty on load.
 ''' </summary>
 Public Class frmcustomizeexam
     Dim inttotques As Integer
-    Dim strtmptext As String
+    Dim strmode As String
     Dim strexname As String
     Dim intexind As Integer
-    Public Sub New(ByVal strtemptext As String, ByVal intexamind As Integer, ByVal strexamname As String)
+    Public Sub New(ByVal stropenmode As String, ByVal intexamind As Integer, ByVal strexamname As String)
         InitializeComponent()
-        strtmptext = strtemptext
+        strmode = stropenmode
         intexind = intexamind
         strexname = strexamname
     End Sub
@@ -25,7 +25,7 @@ Public Class frmcustomizeexam
     Private Sub frmcustomizeexam_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         fill_examcombo()
 
-        If strtmptext = "a" Then
+        If strmode = "a" Then
             lblexamname.Text = "Enter Exam Name:"
             butsave.Text = "Save"
             procto_display_questions_ingrid()
@@ -33,7 +33,7 @@ Public Class frmcustomizeexam
 
             lbltotquesselected.Text = ""
             lbltotquesselected.Text = "Total Question selected: 0"
-        ElseIf strtmptext = "e" Then
+        ElseIf strmode = "e" Then
             txtexamname.Text = strexname
             lblexamname.Text = "Exam Name:"
             butsave.Text = "Update"
@@ -66,7 +66,7 @@ Public Class frmcustomizeexam
         End If
 
         ' The duplicate-name check runs when adding, and in edit mode when the exam is renamed.
-        If strtmptext = "a" OrElse UCase(Me.txtexamname.Text) <> UCase(strexname) Then
+        If strmode = "a" OrElse UCase(Me.txtexamname.Text) <> UCase(strexname) Then
             If check_examname_exists() = True Then
                 MsgBox("Exam Name already exist give different name")
                 Me.txtexamname.Focus()
@@ -104,17 +104,17 @@ Public Class frmcustomizeexam
     Private Sub procto_save_custexams()
         Dim strexname As String = Me.txtexamname.Text
         ' The new index is computed even in edit mode, where it is not used.
-        Dim intexceind As Integer = func_toret_examind()
-        intexceind = intexceind + 1
-        If strtmptext = "a" Then
-            Dim cmdexam As New OleDb.OleDbCommand("insert into User_Cust_Exam(custexamind,custexamname)values(" & intexceind & ",?)", con)
+        Dim intnewexind As Integer = func_toret_examind()
+        intnewexind = intnewexind + 1
+        If strmode = "a" Then
+            Dim cmdexam As New OleDb.OleDbCommand("insert into User_Cust_Exam(custexamind,custexamname)values(" & intnewexind & ",?)", con)
             cmdexam.Parameters.AddWithValue("@custexamname", strexname)
             cmdexam.ExecuteNonQuery()
             MsgBox("Saved")
             ' From now on the form edits the exam it has just saved.
-            strtmptext = "e"
-            intexind = intexceind
-        ElseIf strtmptext = "e" Then
+            strmode = "e"
+            intexind = intnewexind
+        ElseIf strmode = "e" Then
             Dim cmdexam As New OleDb.OleDbCommand("update User_Cust_Exam set custexamname=? where custexamind=" & intexind, con)
             cmdexam.Parameters.AddWithValue("@custexamname", strexname)
             cmdexam.ExecuteNonQuery()
@@ -177,15 +177,15 @@ Public Class frmcustomizeexam
         Return intexind
     End Function
     Private Sub insertinto_custques_table(ByVal intqid As Integer, ByVal intcatind As Integer, ByVal exind As Integer)
-        Dim blnc As Boolean = check_ques_exists(intqid, exind)
-        If blnc = False Then
+        Dim blnexists As Boolean = check_ques_exists(intqid, exind)
+        If blnexists = False Then
             Dim cmdins As New OleDb.OleDbCommand("insert into Cust_Ques_Exam(Qid,catind,custexamind)values(" & intqid & "," & intcatind & "," & exind & ")", con)
             cmdins.ExecuteNonQuery()
         End If
     End Sub
     Private Sub deletefrom_custques_table(ByVal intqid As Integer, ByVal intcatind As Integer, ByVal exind As Integer)
-        Dim blnc As Boolean = check_ques_exists(intqid, exind)
-        If blnc = True Then
+        Dim blnexists As Boolean = check_ques_exists(intqid, exind)
+        If blnexists = True Then
             Dim cmddelete As New OleDb.OleDbCommand("delete * from Cust_Ques_Exam where Qid=" & intqid & " and catind=" & intcatind & " and custexamind=" & exind, con)
             cmddelete.ExecuteNonQuery()
         End If
@@ -212,7 +212,7 @@ Public Class frmcustomizeexam
     Private Function fetch_totalques() As Integer
         Dim intcnt As Integer = 0
         Dim intexamind As Integer = 0
-        If strtmptext = "e" Then
+        If strmode = "e" Then
             Dim cmdcount As New OleDb.OleDbCommand("select * from Cust_Ques_Exam where custexamind=" & intexind, con)
             Dim dtcount As OleDb.OleDbDataReader = cmdcount.ExecuteReader
             While dtcount.Read
@@ -220,7 +220,7 @@ Public Class frmcustomizeexam
             End While
             dtcount.Close()
             Return intcnt
-        ElseIf strtmptext = "a" Then
+        ElseIf strmode = "a" Then
             intexamind = fetch_examind()
             Dim cmdcount As New OleDb.OleDbCommand("select * from Cust_Ques_Exam where custexamind=" & intexamind, con)
             Dim dtcount As OleDb.OleDbDataReader = cmdcount.ExecuteReader

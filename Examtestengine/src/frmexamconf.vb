@@ -8,9 +8,9 @@ Namespace Examtestengine
 Public Class frmexamconf
     Dim strcaller As String
 
-    Public Sub New(ByVal tmpval As String)
+    Public Sub New(ByVal strfrom As String)
         InitializeComponent()
-        strcaller = tmpval
+        strcaller = strfrom
     End Sub
 
     Private Sub frmexamconf_Load(sender As Object, e As EventArgs) Handles MyBase.Load

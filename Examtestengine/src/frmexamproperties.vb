@@ -23,12 +23,12 @@ Public Class frmexamproperties
                         ' not include it.
                         System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls12
                         Dim dataStream As Stream = Nothing
-                        Dim uristring As New Uri("https://www.productreg.example/myphp.php")
-                        Dim req As HttpWebRequest = DirectCast(WebRequest.Create(uristring), HttpWebRequest)
+                        Dim requri As New Uri("https://www.productreg.example/myphp.php")
+                        Dim req As HttpWebRequest = DirectCast(WebRequest.Create(requri), HttpWebRequest)
                         Dim Host As String = Dns.GetHostName()
-                        Dim IP As IPHostEntry = Dns.GetHostEntry(Host)
-                        Dim Name As String = IP.HostName
-                        Dim postdata As String = "productidvalue=" & StrPid & "&hname=" & Name
+                        Dim hostentry As IPHostEntry = Dns.GetHostEntry(Host)
+                        Dim strhostname As String = hostentry.HostName
+                        Dim postdata As String = "productidvalue=" & StrPid & "&hname=" & strhostname
                         Dim sentdata As Byte() = Encoding.UTF8.GetBytes(postdata)
                         req.Method = "POST"
                         req.ContentType = "application/x-www-form-urlencoded"

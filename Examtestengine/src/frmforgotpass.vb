@@ -9,9 +9,9 @@ Namespace Examtestengine
 Public Class frmforgotpass
     Dim stremailid As String
 
-    Public Sub New(ByVal tmpval As String)
+    Public Sub New(ByVal strmailid As String)
         InitializeComponent()
-        stremailid = tmpval
+        stremailid = strmailid
     End Sub
 
     Private Sub butok_Click(sender As Object, e As EventArgs) Handles butok.Click

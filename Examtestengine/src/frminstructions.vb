@@ -12,7 +12,7 @@ Imports Microsoft.Win32
 
 Namespace Examtestengine
 Public Class frminstructions
-    Dim strtemptext As String
+    Dim strexamtitle As String
 
     Dim mintExamHrs As Integer
     Dim mintExamMins As Integer
@@ -28,9 +28,9 @@ Public Class frminstructions
     Dim videobitmap As System.Drawing.Bitmap
     Dim Final_Video As AForge.Video.DirectShow.VideoCaptureDevice = Nothing
 
-    Public Sub New(ByVal tmpval As String)
+    Public Sub New(ByVal strtitle As String)
         InitializeComponent()
-        strtemptext = tmpval
+        strexamtitle = strtitle
     End Sub
 
     Private Sub frminstructions_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -48,7 +48,7 @@ Public Class frminstructions
 
     Private Sub frminstructions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         intnumoflogin = 0
-        gstruservidfoldename = ""
+        gstruservidfoldername = ""
 
         fetchuserphoto_fromdatabase()
         Timer1.Enabled = False
@@ -60,7 +60,7 @@ Public Class frminstructions
 
     End Sub
 
-    Private Sub Label13_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblstartexam.MouseHover
+    Private Sub lblstartexam_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblstartexam.MouseHover
         Me.Cursor = Cursors.Hand
     End Sub
 
@@ -99,16 +99,16 @@ Public Class frminstructions
     End Sub
 
     Private Function checkthestarttimeset() As Boolean
-        Dim bibgetstarttime As Boolean
+        Dim blnschedule As Boolean
         Dim dbcommand As OleDbCommand = New OleDbCommand("select * from AdminConfig where [Index] = 1 ", con)
         Dim dbreader As OleDbDataReader = dbcommand.ExecuteReader()
         If dbreader.HasRows Then
             dbreader.Read()
-            bibgetstarttime = dbreader("Enablescheduletime")
+            blnschedule = dbreader("Enablescheduletime")
             strstarttime = IIf(IsDBNull(dbreader("starttime")), "", dbreader("starttime"))
         End If
         dbreader.Close()
-        If bibgetstarttime = True Then
+        If blnschedule = True Then
             If Not (strstarttime = "") And Not (strstarttime = "") Then
                 Return True
             Else
@@ -123,19 +123,19 @@ Public Class frminstructions
         Dim strtimenow As String
         strtimenow = Date.Now().ToString("hh:mm:ss tt")
 
-        Dim datetime1 As Date = Convert.ToDateTime(strstarttime)
-        Dim datetime2 As Date = Convert.ToDateTime(strtimenow)
-        Dim intdiff As Integer = CInt(Fix(datetime1.Subtract(datetime2).TotalMinutes))
+        Dim dtstart As Date = Convert.ToDateTime(strstarttime)
+        Dim dtnow As Date = Convert.ToDateTime(strtimenow)
+        Dim intdiff As Integer = CInt(Fix(dtstart.Subtract(dtnow).TotalMinutes))
 
-        If Date.Compare(datetime1, datetime2) > 0 Then
+        If Date.Compare(dtstart, dtnow) > 0 Then
             Timer1.Enabled = True
 
             Timer1.Start()
-            calulate_timeleft(intdiff)
+            calculate_timeleft(intdiff)
 
-        ElseIf Date.Compare(datetime1, datetime2) = 0 Then
+        ElseIf Date.Compare(dtstart, dtnow) = 0 Then
             Dim frmexam1 As New frmexam
-            frmexam1.Text = strtemptext
+            frmexam1.Text = strexamtitle
             frmexam1.Show()
             Me.Cursor = System.Windows.Forms.Cursors.Default
             Dispose()
@@ -149,7 +149,7 @@ Public Class frminstructions
         End If
     End Sub
 
-    Private Sub calulate_timeleft(ByVal timediff As Integer)
+    Private Sub calculate_timeleft(ByVal timediff As Integer)
 
         mintExamHrs = timediff \ 60
         mintExamMins = timediff Mod 60
@@ -251,7 +251,7 @@ Public Class frminstructions
                     End If
                 Else
                     Dim frmexam1 As New frmexam
-                    frmexam1.Text = strtemptext
+                    frmexam1.Text = strexamtitle
                     frmexam1.Show()
                     Me.Cursor = System.Windows.Forms.Cursors.Default
                     Dispose()
@@ -259,7 +259,7 @@ Public Class frminstructions
 
             Else
                 Dim frmexam1 As New frmexam
-                frmexam1.Text = strtemptext
+                frmexam1.Text = strexamtitle
                 frmexam1.Show()
                 Me.Cursor = System.Windows.Forms.Cursors.Default
                 Dispose()
@@ -297,7 +297,7 @@ Public Class frminstructions
 
         End If
         Dim frmexam1 As New frmexam
-        frmexam1.Text = strtemptext
+        frmexam1.Text = strexamtitle
         frmexam1.Show()
         Me.Cursor = System.Windows.Forms.Cursors.Default
         Dispose()
@@ -306,10 +306,10 @@ Public Class frminstructions
     Private Sub fetch_userloc()
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         Dim struniquefilename As String
-        struniquefilename = getuniquefilenamr()
+        struniquefilename = getuniquefilename()
         struniquefilename = struniquefilename & "_loc"
 
-        Dim strnewfilename As String = App_path() & "\user_video\" & gstruservidfoldename & "\" & struniquefilename & ".txt"
+        Dim strnewfilename As String = App_path() & "\user_video\" & gstruservidfoldername & "\" & struniquefilename & ".txt"
 
         If IO.File.Exists(strnewfilename) Then
             IO.File.Delete(strnewfilename)
@@ -317,7 +317,7 @@ Public Class frminstructions
         procto_getuserloc()
     End Sub
 
-    Private Function getuniquefilenamr() As String
+    Private Function getuniquefilename() As String
         Dim struniquefilename As String = gstremailid
 
         struniquefilename = Replace(struniquefilename, ".", "")
@@ -436,9 +436,9 @@ Public Class frminstructions
     Private Sub procto_create_directory()
         Dim struniquefilename As String
         If blnimagecasting Then
-            struniquefilename = getuniquefilenamr()
+            struniquefilename = getuniquefilename()
             struniquefilename = struniquefilename & "_vid"
-            gstruservidfoldename = struniquefilename
+            gstruservidfoldername = struniquefilename
 
             If Not (IO.Directory.Exists(App_path() & "\user_video")) Then
                 IO.Directory.CreateDirectory(App_path() & "\user_video")
@@ -456,7 +456,7 @@ Public Class frminstructions
 
             procto_createxmlfile()
         Else
-            gstruservidfoldename = "NA"
+            gstruservidfoldername = "NA"
 
         End If
 
@@ -465,9 +465,9 @@ Public Class frminstructions
                 IO.Directory.CreateDirectory(App_path() & "\user_video")
             End If
 
-            struniquefilename = getuniquefilenamr()
+            struniquefilename = getuniquefilename()
             struniquefilename = struniquefilename & "_vid"
-            gstruservidfoldename = struniquefilename
+            gstruservidfoldername = struniquefilename
             If Not (IO.Directory.Exists(App_path() & "\user_video")) Then
                 IO.Directory.CreateDirectory(App_path() & "\user_video")
             End If
@@ -488,9 +488,9 @@ Public Class frminstructions
                 IO.Directory.CreateDirectory(App_path() & "\user_video")
             End If
 
-            struniquefilename = getuniquefilenamr()
+            struniquefilename = getuniquefilename()
             struniquefilename = struniquefilename & "_vid"
-            gstruservidfoldename = struniquefilename
+            gstruservidfoldername = struniquefilename
             If Not (IO.Directory.Exists(App_path() & "\user_video")) Then
                 IO.Directory.CreateDirectory(App_path() & "\user_video")
             End If
@@ -512,10 +512,10 @@ Public Class frminstructions
         Dim strnewline As String = ""
         Dim struniquefilename As String
 
-        struniquefilename = getuniquefilenamr()
+        struniquefilename = getuniquefilename()
         struniquefilename = struniquefilename & "_loc"
 
-        Dim strnewfilename As String = App_path() & "\user_video\" & gstruservidfoldename & "\" & struniquefilename & ".txt"
+        Dim strnewfilename As String = App_path() & "\user_video\" & gstruservidfoldername & "\" & struniquefilename & ".txt"
         If IO.File.Exists(strnewfilename) Then
 
             Dim fs As New System.IO.FileStream(strnewfilename, IO.FileMode.Open, IO.FileAccess.Read)
@@ -553,21 +553,21 @@ Public Class frminstructions
 
 
     Private Function functo_ret_adminid() As String
-        Dim acvcmd As OleDbCommand
-        Dim acdr As OleDbDataReader
+        Dim cmd As OleDbCommand
+        Dim dr As OleDbDataReader
         Dim stradminid As String
         stradminid = ""
 
-        acvcmd = New OleDbCommand("select * from Cand_Details where candemailid=?", con)
-        acvcmd.Parameters.AddWithValue("@candemailid", If(gstrsuser, ""))
-        acdr = acvcmd.ExecuteReader
-        If acdr.HasRows Then
-            acdr.Read()
+        cmd = New OleDbCommand("select * from Cand_Details where candemailid=?", con)
+        cmd.Parameters.AddWithValue("@candemailid", If(gstrsuser, ""))
+        dr = cmd.ExecuteReader
+        If dr.HasRows Then
+            dr.Read()
 
-            stradminid = acdr.Item(4)
+            stradminid = dr.Item(4)
 
         End If
-        acdr.Close()
+        dr.Close()
 
         Return stradminid
 
@@ -591,32 +591,32 @@ Public Class frminstructions
         Dim rootftppath As String = functoretfinalftppath()
 
 
-        Dim stradmin As String = functo_ret_examname()
+        Dim strexamname As String = functo_ret_examname()
         Dim strcandid As String = functo_ret_adminid()
-        Dim strenginefoldername As String = "User" & strcandid & "_" & stradmin
+        Dim strenginefoldername As String = "User" & strcandid & "_" & strexamname
         Dim requestDir As FtpWebRequest
-        Dim inter As Integer = 0
-        Dim bibcheckfile As Boolean = False
+        Dim intloginattempts As Integer = 0
+        Dim blnaskftplogin As Boolean = False
 
 
         checkfor_ftploginfile()
 
 
-        Dim bib As Boolean = False
+        Dim blncreated As Boolean = False
         Do
 
-            If bibcheckfile = True Then
+            If blnaskftplogin = True Then
                 Dim frmftplogin1 As New frmftplogin()
                 frmftplogin1.ShowDialog()
-                bibcheckfile = False
+                blnaskftplogin = False
 
-                inter = inter + 1
+                intloginattempts = intloginattempts + 1
 
             End If
 
             ServicePointManager.SecurityProtocol = SecurityProtocolType.Ssl3 Or SecurityProtocolType.Tls Or SecurityProtocolType.Tls11 Or SecurityProtocolType.Tls12
 
-            requestDir = CType(FtpWebRequest.Create(rootftppath & "/" & strenginefoldername & "/user_video/" & gstruservidfoldename), FtpWebRequest)
+            requestDir = CType(FtpWebRequest.Create(rootftppath & "/" & strenginefoldername & "/user_video/" & gstruservidfoldername), FtpWebRequest)
 
             requestDir.Credentials = New NetworkCredential(gstrserusername, gstrserpasswd)
 
@@ -624,30 +624,30 @@ Public Class frminstructions
 
             Try
                 Using resp As FtpWebResponse = CType(requestDir.GetResponse(), FtpWebResponse)
-                    bib = True
+                    blncreated = True
                     Exit Do
                 End Using
             Catch ex As WebException
                 Dim response As FtpWebResponse = CType(ex.Response, FtpWebResponse)
                 If response Is Nothing Then
-                    bib = False
+                    blncreated = False
                     Exit Do
                 End If
                 If response.StatusCode = FtpStatusCode.ActionNotTakenFileUnavailable Then
-                    bib = False
+                    blncreated = False
                     Exit Do
                 ElseIf FtpStatusCode.NotLoggedIn = response.StatusCode Then
 
-                    If inter < 5 And gblnftplogincancel = False Then
+                    If intloginattempts < 5 And gblnftplogincancel = False Then
                         MessageBox.Show("FTP login failed,please enter FTP login details")
 
-                        bibcheckfile = True
+                        blnaskftplogin = True
                         Continue Do
                     Else
                         MsgBox("Login failed or cancelled")
-                        bibcheckfile = False
+                        blnaskftplogin = False
                         gblnftplogincancel = False
-                        bib = False
+                        blncreated = False
                         Exit Do
                     End If
 
@@ -655,24 +655,24 @@ Public Class frminstructions
                 Exit Do
             End Try
         Loop
-        Return bib
+        Return blncreated
 
     End Function
 
     Private Sub checkfor_enablevideo()
-        Dim acvcmd As OleDbCommand
-        Dim acdr As OleDbDataReader
+        Dim cmd As OleDbCommand
+        Dim dr As OleDbDataReader
 
 
-        acvcmd = New OleDbCommand("SELECT imagecasting,geolocation,videocasting FROM AdminConfig where [Index] = 1 ", con)
-        acdr = acvcmd.ExecuteReader
-        If acdr.HasRows Then
-            acdr.Read()
-            blnimagecasting = acdr.Item("imagecasting")
-            blngeoloc = acdr.Item("geolocation")
-            blnscrrec = acdr.Item("videocasting")
+        cmd = New OleDbCommand("SELECT imagecasting,geolocation,videocasting FROM AdminConfig where [Index] = 1 ", con)
+        dr = cmd.ExecuteReader
+        If dr.HasRows Then
+            dr.Read()
+            blnimagecasting = dr.Item("imagecasting")
+            blngeoloc = dr.Item("geolocation")
+            blnscrrec = dr.Item("videocasting")
         End If
-        acdr.Close()
+        dr.Close()
 
         If gblnexamonline Then
             If blnimagecasting = True And blnscrrec = True Then

@@ -39,19 +39,19 @@ Public Class frmmobileverification
         End If
     End Sub
     Private Function functoret_mobilenum() As String
-        Dim mobilenum1 As Long = 0
-        Dim mobilenum As OleDbCommand
-        Dim stdmo As OleDbDataReader
-        mobilenum = New OleDbCommand("select * from Cand_Details where candemailid=?", con)
+        Dim mobilenum As Long = 0
+        Dim cmd As OleDbCommand
+        Dim rdr As OleDbDataReader
+        cmd = New OleDbCommand("select * from Cand_Details where candemailid=?", con)
         ' Appending "" turns a Nothing email into an empty string, so the parameter is never null.
-        mobilenum.Parameters.AddWithValue("@candemailid", gstremailid & "")
-        stdmo = mobilenum.ExecuteReader
-        If stdmo.HasRows Then
-            stdmo.Read()
-            mobilenum1 = IIf(IsDBNull(stdmo!candmobnum), 0, stdmo!candmobnum)
+        cmd.Parameters.AddWithValue("@candemailid", gstremailid & "")
+        rdr = cmd.ExecuteReader
+        If rdr.HasRows Then
+            rdr.Read()
+            mobilenum = IIf(IsDBNull(rdr!candmobnum), 0, rdr!candmobnum)
         End If
-        stdmo.Close()
-        Return mobilenum1
+        rdr.Close()
+        Return mobilenum
     End Function
     Private Function validate_mobilenum() As Boolean
         ' Exactly ten digits 0-9; spaces, a plus sign or surrounding blanks fail.

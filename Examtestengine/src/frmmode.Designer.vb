@@ -37,8 +37,8 @@ Partial Class frmmode
         Me.rdoexammode = New System.Windows.Forms.RadioButton()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.LinkLabel1 = New System.Windows.Forms.LinkLabel()
-        Me.Button2 = New System.Windows.Forms.Button()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.butresults = New System.Windows.Forms.Button()
+        Me.butexamconf = New System.Windows.Forms.Button()
         Me.buthelp = New System.Windows.Forms.Button()
         Me.butexit = New System.Windows.Forms.Button()
         Me.butnext = New System.Windows.Forms.Button()
@@ -193,8 +193,8 @@ Partial Class frmmode
         'Panel1
         '
         Me.Panel1.Controls.Add(Me.LinkLabel1)
-        Me.Panel1.Controls.Add(Me.Button2)
-        Me.Panel1.Controls.Add(Me.Button1)
+        Me.Panel1.Controls.Add(Me.butresults)
+        Me.Panel1.Controls.Add(Me.butexamconf)
         Me.Panel1.Controls.Add(Me.buthelp)
         Me.Panel1.Controls.Add(Me.butexit)
         Me.Panel1.Controls.Add(Me.butnext)
@@ -215,27 +215,27 @@ Partial Class frmmode
         Me.LinkLabel1.TabStop = True
         Me.LinkLabel1.Text = "Help"
         '
-        'Button2
+        'butresults
         '
-        Me.Button2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button2.Location = New System.Drawing.Point(249, 5)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(89, 23)
-        Me.Button2.TabIndex = 12
-        Me.Button2.Text = "Results"
-        Me.Button2.UseVisualStyleBackColor = True
-        Me.Button2.Visible = False
+        Me.butresults.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.butresults.Location = New System.Drawing.Point(249, 5)
+        Me.butresults.Name = "butresults"
+        Me.butresults.Size = New System.Drawing.Size(89, 23)
+        Me.butresults.TabIndex = 12
+        Me.butresults.Text = "Results"
+        Me.butresults.UseVisualStyleBackColor = True
+        Me.butresults.Visible = False
         '
-        'Button1
+        'butexamconf
         '
-        Me.Button1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1.Location = New System.Drawing.Point(353, 3)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(80, 26)
-        Me.Button1.TabIndex = 11
-        Me.Button1.Text = "Examconf"
-        Me.Button1.UseVisualStyleBackColor = True
-        Me.Button1.Visible = False
+        Me.butexamconf.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.butexamconf.Location = New System.Drawing.Point(353, 3)
+        Me.butexamconf.Name = "butexamconf"
+        Me.butexamconf.Size = New System.Drawing.Size(80, 26)
+        Me.butexamconf.TabIndex = 11
+        Me.butexamconf.Text = "Examconf"
+        Me.butexamconf.UseVisualStyleBackColor = True
+        Me.butexamconf.Visible = False
         '
         'buthelp
         '
@@ -330,8 +330,8 @@ Partial Class frmmode
     Friend WithEvents ToolTip1 As ToolTip
     Friend WithEvents Panel2 As Panel
     Friend WithEvents buthelp As Button
-    Friend WithEvents Button1 As Button
-    Friend WithEvents Button2 As Button
+    Friend WithEvents butexamconf As Button
+    Friend WithEvents butresults As Button
     Friend WithEvents LinkLabel1 As LinkLabel
     Friend WithEvents lblversion As Label
 End Class

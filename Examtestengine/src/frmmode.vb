@@ -236,7 +236,7 @@ Public Class frmmode
         butnext_Click(butnext, New System.EventArgs())
     End Sub
 
-    Private Sub mnufinaexam_click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnufinalexam_click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         rdoexammode.Checked = True
         rdofinalexam.Checked = True
     End Sub
@@ -384,7 +384,7 @@ Public Class frmmode
 
         Dim noofquestions As Integer = fetch_bookmarkedques()
         Dim incorrects As Integer = fetch_incorrectques()
-        Dim custques As Integer = fetch_custmiseexams()
+        Dim custques As Integer = fetch_customiseexams()
         panelselexam.Visible = True
         Dim i As Integer
         If gblnmuser = True Then
@@ -786,7 +786,7 @@ Public Class frmmode
     Private Sub fetch_userloc()
         Me.Cursor = Cursors.WaitCursor
         Dim filname As String
-        filname = getuniquefilenamr()
+        filname = getuniquefilename()
         Dim filnamloc As String
         filnamloc = App_path() & "\" & filname & ".txt"
         If File.Exists(filnamloc) Then
@@ -800,7 +800,7 @@ Public Class frmmode
     ''' <summary>
     ''' Builds the name from gstremailid with ".", "@" and "-" removed, followed by "_loc".
     ''' </summary>
-    Private Function getuniquefilenamr() As String
+    Private Function getuniquefilename() As String
         Dim filname As String
         filname = gstremailid
         filname = Replace(filname, ".", "")
@@ -889,7 +889,7 @@ Public Class frmmode
         Return i
     End Function
 
-    Private Function fetch_custmiseques() As Integer
+    Private Function fetch_customiseques() As Integer
         Dim cmd As OleDbCommand
         Dim rdr As OleDbDataReader
         Dim examind, i As Integer
@@ -919,7 +919,7 @@ Public Class frmmode
         Return i
     End Function
 
-    Private Function fetch_custmiseexams() As Integer
+    Private Function fetch_customiseexams() As Integer
         Dim cmd As OleDbCommand
         Dim rdr As OleDbDataReader
         Dim i As Integer
@@ -1094,7 +1094,7 @@ Public Class frmmode
     Private Sub buthelp_Click(sender As Object, e As EventArgs) Handles buthelp.Click
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub butexamconf_Click(sender As Object, e As EventArgs) Handles butexamconf.Click
         'call the form exam conf
         Dim frmexconf As New frmexamconf("")
         frmexconf.Show()
@@ -1142,7 +1142,7 @@ Public Class frmmode
     Private Sub procto_endis_customexams()
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+    Private Sub butresults_Click(sender As Object, e As EventArgs) Handles butresults.Click
         Dim frmcandres As New frmcandresults
         frmcandres.Show()
     End Sub

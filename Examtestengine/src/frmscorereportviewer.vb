@@ -3,10 +3,10 @@ Namespace Examtestengine
 Public Class frmscorereportviewer
     Dim strres As String
     Dim strcatscore() As String
-    Public Sub New(ByVal strures As String, ByVal strcatsc() As String)
+    Public Sub New(ByVal strresult As String, ByVal strcatscores() As String)
         InitializeComponent()
-        strres = strures
-        strcatscore = strcatsc
+        strres = strresult
+        strcatscore = strcatscores
 
     End Sub
     Private Sub frmscorereportviewer_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
@@ -14,7 +14,7 @@ Public Class frmscorereportviewer
     End Sub
     Private Sub display_content_inrichtextbox()
         Dim strdisp As String = ""
-        Dim mintfuntion As Integer
+        Dim intdispstart As Integer
         ' strres must hold at least 11 '#'-separated fields: name, date, time, exam number, grade,
         ' score, max score, pass score, percentage, result, pass percentage.
         Dim strreportcontent() As String = Split(strres, "#")
@@ -38,14 +38,14 @@ Public Class frmscorereportviewer
                     vbCrLf & vbCrLf
             ' The length is taken before appending, so only the new block gets Courier 10 and the
             ' title line keeps its designer font.
-            mintfuntion = Len(RichTextBox1.Text)
-            Dim intncat As Integer = Len(strdisp)
+            intdispstart = Len(rtxtreport.Text)
+            Dim intndisp As Integer = Len(strdisp)
 
-            RichTextBox1.AppendText(strdisp)
+            rtxtreport.AppendText(strdisp)
 
-            RichTextBox1.Select(mintfuntion, intncat)
+            rtxtreport.Select(intdispstart, intndisp)
             Dim MyFont As New Font("Courier New", 10, FontStyle.Regular)
-            RichTextBox1.SelectionFont = MyFont
+            rtxtreport.SelectionFont = MyFont
 
             ' This must run after the append, because it finds each caption by searching the box's
             ' current text.
@@ -55,12 +55,12 @@ Public Class frmscorereportviewer
             If save_image() Then
                 ' The caret goes to the end with an empty selection, so the pasted image is added and
                 ' nothing already there is replaced.
-                RichTextBox1.SelectionStart = Len(RichTextBox1.Text)
-                RichTextBox1.SelectionLength = 0
+                rtxtreport.SelectionStart = Len(rtxtreport.Text)
+                rtxtreport.SelectionLength = 0
                 Dim img As Image
                 img = Image.FromFile(IO.Path.GetFullPath(App_path() & "\percscale.png"))
                 Clipboard.SetImage(img)
-                RichTextBox1.Paste()
+                rtxtreport.Paste()
                 ' Image.FromFile keeps the file locked until the image is disposed. Releasing it lets
                 ' save_image overwrite the png next time.
                 img.Dispose()
@@ -91,7 +91,7 @@ Public Class frmscorereportviewer
             strsavename = savedia.FileName
             If strsavename <> "" Then
                 ' With only a path, SaveFile writes the RTF format.
-                RichTextBox1.SaveFile(strsavename)
+                rtxtreport.SaveFile(strsavename)
             End If
         End If
     End Sub
@@ -105,14 +105,14 @@ Public Class frmscorereportviewer
 
 
         Dim mintmcat As Integer = functionto_retcatlength()
-        intftext = Len(RichTextBox1.Text)
+        intftext = Len(rtxtreport.Text)
         intnttext = Len(mstrdispcategory)
 
-        RichTextBox1.AppendText(mstrdispcategory)
+        rtxtreport.AppendText(mstrdispcategory)
 
-        RichTextBox1.Select(intftext, intnttext)
+        rtxtreport.Select(intftext, intnttext)
 
-        RichTextBox1.SelectionFont = myFont
+        rtxtreport.SelectionFont = myFont
 
         ' "Category" is 8 characters, so this header padding lines "Score Obtained" up with the
         ' rows padded to mintmcat.
@@ -123,58 +123,58 @@ Public Class frmscorereportviewer
             intncat = Len(strcategoryscore(1))
             mstrdispscores = mstrdispscores & vbCrLf & vbCrLf & strcategoryscore(0) & Space(6 - Len(strcategoryscore(0))) & strcategoryscore(1) & Space(mintmcat - intncat) & strcategoryscore(2) & vbCrLf & vbCrLf
         Next i
-        Dim intstrdisp As Integer = Len(RichTextBox1.Text)
+        Dim intstrdisp As Integer = Len(rtxtreport.Text)
         Dim intnstr As Integer = Len(mstrdispscores)
 
-        RichTextBox1.AppendText(mstrdispscores)
+        rtxtreport.AppendText(mstrdispscores)
 
-        RichTextBox1.Select(intstrdisp, intnstr)
+        rtxtreport.Select(intstrdisp, intnstr)
         Dim myRegularFont As New Font("Courier New", 10, FontStyle.Regular)
-        RichTextBox1.SelectionFont = myRegularFont
+        rtxtreport.SelectionFont = myRegularFont
     End Sub
     ''' <summary>
     ''' Returns the longest category name length plus 2. Anything under 8, an empty list included,
     ''' becomes 15, giving 17.
     ''' </summary>
     Private Function functionto_retcatlength()
-        Dim intnmc As Integer
-        Dim mintmc As Integer
-        Dim strcatscre() As String
+        Dim intnamelen As Integer
+        Dim mintmaxlen As Integer
+        Dim strcatfields() As String
         Dim i As Integer
         For i = 0 To UBound(strcatscore) - 1
-            strcatscre = Split(strcatscore(i), "#")
-            intnmc = Len(strcatscre(1))
-            If intnmc >= mintmc Then
-                mintmc = intnmc
+            strcatfields = Split(strcatscore(i), "#")
+            intnamelen = Len(strcatfields(1))
+            If intnamelen >= mintmaxlen Then
+                mintmaxlen = intnamelen
             End If
         Next i
-        If mintmc > 0 Then
+        If mintmaxlen > 0 Then
         Else
-            mintmc = 15
+            mintmaxlen = 15
         End If
-        If mintmc < 8 Then
-            mintmc = 15
+        If mintmaxlen < 8 Then
+            mintmaxlen = 15
         End If
-        Return mintmc + 2
+        Return mintmaxlen + 2
     End Function
     Private Sub proctochange_fontinrichtextbox()
         Dim myFont As New Font("Courier New", 10, FontStyle.Bold)
-        RichTextBox1.Select(RichTextBox1.Text.IndexOf("Date:"), "Date:".Length)
-        RichTextBox1.SelectionFont = myFont
-        RichTextBox1.Select(RichTextBox1.Text.IndexOf("Candidate Name:"), "Candidate Name:".Length)
-        RichTextBox1.SelectionFont = myFont
-        RichTextBox1.Select(RichTextBox1.Text.IndexOf("Exam Number:"), "Exam Number:".Length)
-        RichTextBox1.SelectionFont = myFont
-        RichTextBox1.Select(RichTextBox1.Text.IndexOf("Time:"), "Time:".Length)
-        RichTextBox1.SelectionFont = myFont
-        RichTextBox1.Select(RichTextBox1.Text.IndexOf("Max Score:"), "Max Score:".Length)
-        RichTextBox1.SelectionFont = myFont
-        RichTextBox1.Select(RichTextBox1.Text.IndexOf("Pass Score:"), "Pass Score:".Length)
-        RichTextBox1.SelectionFont = myFont
-        RichTextBox1.Select(RichTextBox1.Text.IndexOf("Score Obtained:"), "Score Obtained:".Length)
-        RichTextBox1.SelectionFont = myFont
-        RichTextBox1.Select(RichTextBox1.Text.IndexOf("Grade:"), "Grade:".Length)
-        RichTextBox1.SelectionFont = myFont
+        rtxtreport.Select(rtxtreport.Text.IndexOf("Date:"), "Date:".Length)
+        rtxtreport.SelectionFont = myFont
+        rtxtreport.Select(rtxtreport.Text.IndexOf("Candidate Name:"), "Candidate Name:".Length)
+        rtxtreport.SelectionFont = myFont
+        rtxtreport.Select(rtxtreport.Text.IndexOf("Exam Number:"), "Exam Number:".Length)
+        rtxtreport.SelectionFont = myFont
+        rtxtreport.Select(rtxtreport.Text.IndexOf("Time:"), "Time:".Length)
+        rtxtreport.SelectionFont = myFont
+        rtxtreport.Select(rtxtreport.Text.IndexOf("Max Score:"), "Max Score:".Length)
+        rtxtreport.SelectionFont = myFont
+        rtxtreport.Select(rtxtreport.Text.IndexOf("Pass Score:"), "Pass Score:".Length)
+        rtxtreport.SelectionFont = myFont
+        rtxtreport.Select(rtxtreport.Text.IndexOf("Score Obtained:"), "Score Obtained:".Length)
+        rtxtreport.SelectionFont = myFont
+        rtxtreport.Select(rtxtreport.Text.IndexOf("Grade:"), "Grade:".Length)
+        rtxtreport.SelectionFont = myFont
 
     End Sub
     Private Function save_image() As Boolean

@@ -12,7 +12,7 @@ End Class
 Public Class Frmflowchartanddisclaimer
     Inherits Form
 
-    Public Sub New(ByVal tmpval As String)
+    Public Sub New(ByVal strpage As String)
     End Sub
 End Class
 

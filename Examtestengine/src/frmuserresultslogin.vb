@@ -26,12 +26,12 @@ Public Class frmuserresultslogin
                         Dim strhname As String = System.Net.Dns.GetHostName()
                         Dim ipHostEntry As Net.IPHostEntry = System.Net.Dns.GetHostEntry(strhname)
                         Dim strscname As String = ipHostEntry.HostName
-                        Dim candinfoadd As String = "productidvalue=" + StrPid + "&hname=" + strscname
-                        Dim byteCandinfoAdd() As Byte = System.Text.Encoding.UTF8.GetBytes(candinfoadd)
+                        Dim strpostdata As String = "productidvalue=" + StrPid + "&hname=" + strscname
+                        Dim bytepostdata() As Byte = System.Text.Encoding.UTF8.GetBytes(strpostdata)
                         request.Method = "POST"
                         request.ContentType = "application/x-www-form-urlencoded"
                         stream = request.GetRequestStream()
-                        stream.Write(byteCandinfoAdd, 0, byteCandinfoAdd.Length)
+                        stream.Write(bytepostdata, 0, bytepostdata.Length)
                         stream.Close()
                         Dim response As System.Net.WebResponse = request.GetResponse()
                         stream = response.GetResponseStream()
@@ -87,26 +87,26 @@ Public Class frmuserresultslogin
 
     End Sub
     Private Sub fetchcnameforuser(ByVal uname As String)
-        Dim gcmd = New OleDbCommand("select * from Cand_Details where candemailid=?", con)
-        gcmd.Parameters.AddWithValue("?", gstrsuser)
-        Dim MyData As OleDbDataReader = gcmd.ExecuteReader()
-        If MyData.HasRows Then
-            MyData.Read()
-            gstrcname = MyData(1)
+        Dim cmd = New OleDbCommand("select * from Cand_Details where candemailid=?", con)
+        cmd.Parameters.AddWithValue("?", gstrsuser)
+        Dim rdr As OleDbDataReader = cmd.ExecuteReader()
+        If rdr.HasRows Then
+            rdr.Read()
+            gstrcname = rdr(1)
         End If
-        MyData.Close()
+        rdr.Close()
     End Sub
 
     Private Function checkforpassword() As Boolean
         Dim strpass As String = ""
-        Dim gcmd = New OleDbCommand("select candpassword from Cand_Details where candemailid=?", con)
-        gcmd.Parameters.AddWithValue("?", gstrsuser)
-        Dim MyData As OleDbDataReader = gcmd.ExecuteReader()
-        If MyData.HasRows Then
-            MyData.Read()
-            strpass = MyData(0)
+        Dim cmd = New OleDbCommand("select candpassword from Cand_Details where candemailid=?", con)
+        cmd.Parameters.AddWithValue("?", gstrsuser)
+        Dim rdr As OleDbDataReader = cmd.ExecuteReader()
+        If rdr.HasRows Then
+            rdr.Read()
+            strpass = rdr(0)
         End If
-        MyData.Close()
+        rdr.Close()
         If strpass = Trim(txtpassword.Text) Then
             Return True
         Else
@@ -163,15 +163,15 @@ Public Class frmuserresultslogin
 
     Private Function check_defaultuserenabled() As Boolean
         Dim bdefault As Boolean
-        Dim gcmd1 = New OleDbCommand("select * from AdminConfig", con)
-        Dim MyData1 As OleDbDataReader = gcmd1.ExecuteReader()
+        Dim cmd = New OleDbCommand("select * from AdminConfig", con)
+        Dim rdr As OleDbDataReader = cmd.ExecuteReader()
         Dim bdefaultuser As Boolean
-        If MyData1.HasRows Then
-            MyData1.Read()
-            bdefaultuser = MyData1(20)
+        If rdr.HasRows Then
+            rdr.Read()
+            bdefaultuser = rdr(20)
 
         End If
-        MyData1.Close()
+        rdr.Close()
         If bdefaultuser = True Then
             bdefault = True
         ElseIf bdefaultuser = False Then
@@ -182,9 +182,9 @@ Public Class frmuserresultslogin
 
     Private Sub lblforgotpass_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblforgotpass.LinkClicked
         Dim frm As Form
-        Dim gstrselectedemailid As String = ""
-        gstrselectedemailid = cbousername.Text
-        frm = New frmforgotpass(gstrselectedemailid)
+        Dim strselectedemailid As String = ""
+        strselectedemailid = cbousername.Text
+        frm = New frmforgotpass(strselectedemailid)
         frm.ShowDialog()
     End Sub
 

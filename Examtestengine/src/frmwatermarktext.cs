@@ -53,7 +53,7 @@ namespace Examtestengine
             butcancel = new Button();
             txtwtext = new TextBox();
             butenter = new Button();
-            lblpasswd = new Label();
+            lblwtext = new Label();
             Panel1.SuspendLayout();
             SuspendLayout();
             // 
@@ -80,7 +80,7 @@ namespace Examtestengine
             Panel1.Controls.Add(butcancel);
             Panel1.Controls.Add(txtwtext);
             Panel1.Controls.Add(butenter);
-            Panel1.Controls.Add(lblpasswd);
+            Panel1.Controls.Add(lblwtext);
             Panel1.Font = new Font("Segoe UI", 11.25f, System.Drawing.FontStyle.Regular, GraphicsUnit.Point, 0);
             Panel1.Location = new System.Drawing.Point(31, 54);
             Panel1.Name = "Panel1";
@@ -187,15 +187,15 @@ namespace Examtestengine
             butenter.Text = "OK";
             butenter.UseVisualStyleBackColor = false;
             // 
-            // lblpasswd
+            // lblwtext
             // 
-            lblpasswd.AutoSize = true;
-            lblpasswd.Font = new Font("Segoe UI", 11.25f, System.Drawing.FontStyle.Regular, GraphicsUnit.Point, 0);
-            lblpasswd.Location = new System.Drawing.Point(19, 75);
-            lblpasswd.Name = "lblpasswd";
-            lblpasswd.Size = new System.Drawing.Size(115, 20);
-            lblpasswd.TabIndex = 0;
-            lblpasswd.Text = "Watermark Text:";
+            lblwtext.AutoSize = true;
+            lblwtext.Font = new Font("Segoe UI", 11.25f, System.Drawing.FontStyle.Regular, GraphicsUnit.Point, 0);
+            lblwtext.Location = new System.Drawing.Point(19, 75);
+            lblwtext.Name = "lblwtext";
+            lblwtext.Size = new System.Drawing.Size(115, 20);
+            lblwtext.TabIndex = 0;
+            lblwtext.Text = "Watermark Text:";
             // 
             // frmwatermarktext
             // 
@@ -276,7 +276,7 @@ namespace Examtestengine
             }
         }
 
-        internal virtual Label lblpasswd { get; set; }
+        internal virtual Label lblwtext { get; set; }
 
         private RadioButton _rdowimage;
 
@@ -475,16 +475,16 @@ namespace Examtestengine
             }
         }
 
-        private void copy_thefiles(string strfilename, string strfilename1)
+        private void copy_thefiles(string strsourcepath, string strfilename)
         {
             // Builds the destination as the program folder plus the bare file name. For example,
             // choosing "D:\pics\logo.jpg" gives App_path() + "\logo.jpg".
-            string strpass = modcon.App_path() + @"\" + strfilename1;
+            string strdestpath = modcon.App_path() + @"\" + strfilename;
             // A file of that name already in the program folder is replaced by the newly chosen
             // one, unless it is the chosen file itself. File.Copy throws if the source cannot be
             // read or the folder cannot be written.
-            if (!string.Equals(Path.GetFullPath(strfilename), Path.GetFullPath(strpass), StringComparison.OrdinalIgnoreCase))
-                File.Copy(strfilename, strpass, true);
+            if (!string.Equals(Path.GetFullPath(strsourcepath), Path.GetFullPath(strdestpath), StringComparison.OrdinalIgnoreCase))
+                File.Copy(strsourcepath, strdestpath, true);
         }
 
         private void rdowimage_Click(object sender, EventArgs e)

@@ -30,7 +30,7 @@ Public Module modcon
     Public gblncandres1 As Boolean
     Public gblnResOpen As Boolean
     Public gblnftplogincancel As Boolean
-    Public gstruservidfoldename As String = ""
+    Public gstruservidfoldername As String = ""
     Public gstrlat As String = ""
     Public gstrlong As String = ""
     Public gstrserusername As String = ""
@@ -274,7 +274,7 @@ Public Module modcon
         doc.LoadXml("<exam/>")
         doc.DocumentElement.SetAttribute("user", gstremailid)
         doc.DocumentElement.SetAttribute("name", gstrExamName)
-        doc.Save(App_path() & "\user_video\" & gstruservidfoldename & "\exam.xml")
+        doc.Save(App_path() & "\user_video\" & gstruservidfoldername & "\exam.xml")
     End Sub
 
     Public Sub save_candexamdetails_toserver()
