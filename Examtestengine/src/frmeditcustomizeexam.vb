@@ -19,7 +19,7 @@ Public Class frmeditcustomizeexam
         Dim rsddispcust As OleDb.OleDbDataReader
         Dim inti As Integer
         Dim intexamind As Integer
-        Dim inttotquestospexam As Integer
+        Dim inttotquesofexam As Integer
 
         ' Cleared first so that reloading the list does not append duplicate rows.
         dgeditdelcustexam.Rows.Clear()
@@ -37,8 +37,8 @@ Public Class frmeditcustomizeexam
             ' The Tag of the name cell holds the exam's custexamind; the edit button reads it back
             ' from here, so it must stay on column 1.
             dgeditdelcustexam.Rows(inti).Cells(1).Tag = rsddispcust.Item(0)
-            inttotquestospexam = fetch_totques(intexamind)
-            dgeditdelcustexam.Rows(inti).Cells(2).Value = inttotquestospexam
+            inttotquesofexam = fetch_totques(intexamind)
+            dgeditdelcustexam.Rows(inti).Cells(2).Value = inttotquesofexam
             inti = inti + 1
         End While
         rsddispcust.Close()
@@ -46,17 +46,17 @@ Public Class frmeditcustomizeexam
     Private Function fetch_totques(intexamind As Integer) As Integer
         Dim cmdfetchquescount As OleDb.OleDbCommand
         Dim rsdfetchquescount As OleDb.OleDbDataReader
-        Dim inttotcou As Integer
+        Dim inttotcount As Integer
 
         ' Counts the exam's questions by reading every matching row, so an exam with no questions
         ' gives 0.
         cmdfetchquescount = New OleDb.OleDbCommand("select * from Cust_Ques_Exam where custexamind=" + CStr(intexamind), con)
         rsdfetchquescount = cmdfetchquescount.ExecuteReader
         While rsdfetchquescount.Read
-            inttotcou = inttotcou + 1
+            inttotcount = inttotcount + 1
         End While
         rsdfetchquescount.Close()
-        Return inttotcou
+        Return inttotcount
     End Function
 
     Private Sub butclose_Click(sender As Object, e As EventArgs) Handles butclose.Click

@@ -628,7 +628,7 @@ Public Class frmmode
         Dim cmd As OleDbCommand
         Dim intqusid As Integer = 0  'used for insertion into the table
         Dim i As Integer
-        Dim noofquest As Short
+        Dim shstartques As Short
         Dim qusno As Integer
         Dim totalquestions As Integer = fetch_questions()
 
@@ -684,8 +684,8 @@ Public Class frmmode
 
             gblnFullExam = True
             ' The final exam draws from the first question on.
-            noofquest = 1
-            Fetchquesfor_finalexam("Questions", gintExTotQues, True, False, noofquest)
+            shstartques = 1
+            Fetchquesfor_finalexam("Questions", gintExTotQues, True, False, shstartques)
         ElseIf i = noofexams And rdobookmarkexam.Checked = True Then 'for checking bookmarked exam
             'get the count of bookmarked questions
             qusno = fetch_bookmarkedques()
@@ -739,10 +739,10 @@ Public Class frmmode
                 Exit Sub
             End If
             ' This is the start position in Questions. For example, with 50 questions per exam,
-            ' exam 3 starts at (2 * 50) + 1 = 101. noofquest is a Short, so a start beyond 32767
+            ' exam 3 starts at (2 * 50) + 1 = 101. shstartques is a Short, so a start beyond 32767
             ' raises an overflow error.
-            noofquest = ((selectedexam - 1) * gintExTotQues) + 1
-            FetchQuest("Questions", gintExTotQues, True, True, noofquest)
+            shstartques = ((selectedexam - 1) * gintExTotQues) + 1
+            FetchQuest("Questions", gintExTotQues, True, True, shstartques)
         End If
 
         ' All these radio buttons share panelselexam, so only one is checked and only one
